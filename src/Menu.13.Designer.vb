@@ -1,0 +1,4 @@
+Partial Public Class Menu
+    Inherits System.Windows.Forms.Form
+
+End Class

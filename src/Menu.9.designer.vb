@@ -1,0 +1,4 @@
+Partial Class Menu
+    Inherits System.Windows.Forms.Form
+
+End Class
