@@ -467,6 +467,8 @@ Module Functions
             ' When disabled only the connection page's controls are reset by their tags; the other
             ' main pages are already removed.
             SetTabControlsVisibility(Menu.TabCommSettings)  'reset all tags
+            ' Mono leaves the page that moves into the selected place hidden.
+            Menu.TabCommSettings.Show()
         End If
         ' Runs after the rebuild so added pages get their texts in the chosen language.
         ChangeLanguage()
@@ -1866,6 +1868,7 @@ Module Functions
     ''' <param name="Value"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
+    <Runtime.CompilerServices.Extension>
     Public Function ConstructFieldValue(Register As RegisterValue, Value As Integer) As String
         ' Value / Factor, rounded to Precision decimals, with no digit grouping: Factor 10,
         ' Precision 1 and 1234 give "123.4". A negative Precision rounds to tens, hundreds and so

@@ -368,11 +368,11 @@ Partial Public Class Menu
             Case "0916"
                 ' At this level the CRC also covers the four SensorID registers before 416-417.
                 AddRegistersToCRC(CRC_Byte, SensorID.Pointer, 4)
-                ModBusArray(416).AsUShort = AccessLevelValue.FactorySettings
+                ModBusArray(416).AsUShort = AccessLevelValue.Reseller
                 AddRegistersToCRC(CRC_Byte, 416, 2)
                 CRC_Byte = CRC_Byte \ 256 + 256 * (CRC_Byte Mod 256) ' Swap hi/low-byte
                 SaveRegistervalue(419, CRC_Byte, False)
-                SaveRegistervalue(416, CInt(AccessLevelValue.FactorySettings), False)
+                SaveRegistervalue(416, CInt(AccessLevelValue.Reseller), False)
             Case Else
                 ' Any unrecognised entry writes level 0.
                 SaveRegistervalue(416, 0, False)

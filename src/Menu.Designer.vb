@@ -10,7 +10,7 @@ Partial Class Menu
     Friend WithEvents Timer1 As Timer
 
     Friend WithEvents SaveFileDialog1 As SaveFileDialog
-    Friend WithEvents MainTabControl As TabControl
+    Friend WithEvents MainTabControl As System.Windows.Forms.TabControl
     Friend WithEvents TabMeasurement As TabPage
     Friend WithEvents GroupBox2 As GroupBox
     Friend WithEvents Measure_TextBox_Value As TextBox
@@ -55,7 +55,7 @@ Partial Class Menu
     Friend WithEvents DataExp_CheckBox_Date As CheckBox
     Friend WithEvents DataExp_CheckBox_Time As CheckBox
     Friend WithEvents TabFactorySettings As TabPage
-    Friend WithEvents FactorySettingsTabControl As TabControl
+    Friend WithEvents FactorySettingsTabControl As System.Windows.Forms.TabControl
     Friend WithEvents TabFSSettings As TabPage
     Friend WithEvents FS_SET_Combo_ModbusBaudrate As ComboBox
     Friend WithEvents FS_SET_Label_ModbusBaudrate As Label

@@ -55,6 +55,8 @@ Partial Public Class Menu
 
         ' Tabs stay disabled until a connection is made.
         Call EnableTabPages(False)
+        ' The adapters' ports are listed at the start.
+        Call EnterTabCommSettings()
 
     End Sub
 

@@ -530,6 +530,18 @@ Module Tabcontrol
 
     End Sub
 
+    ''' <summary>
+    ''' Sets each control's caption from the translation file's entry for the chosen language. A control
+    ''' without an entry, or not on the form at the moment, keeps its caption.
+    ''' </summary>
+    Public Sub ChangeLanguage()
+        For Each Entry As XmlElement In XMLTranslate.DocumentElement.SelectNodes("control")
+            Dim Caption As XmlNode = Entry.SelectSingleNode(My.Settings.Language)
+            Dim Target As Control = FindControlByName(Menu, Entry.GetAttribute("Name"))
+            If Caption IsNot Nothing And Target IsNot Nothing Then Target.Text = Caption.InnerText
+        Next
+    End Sub
+
     Public Sub LoadLanguageSelectionItems()
 
         Dim lStotreItems As New List(Of ObjectTextPair)

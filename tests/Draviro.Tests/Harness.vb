@@ -1,0 +1,96 @@
+Imports System.Reflection
+
+''' <summary>
+''' Drives the program's own main form on the test thread: starts and stops the sensor stand-in,
+''' pumps the message loop, answers the program's message boxes and fills its file dialogs.
+''' </summary>
+Public Module Harness
+    Public Messages As New List(Of String)
+    Public Answers As New Queue(Of DialogResult)
+    Public FileAnswers As New Queue(Of String)
+    Private WithEvents Closer As Timer
+    Private Standin As Process
+
+    Public ReadOnly Property App As Draviro.Menu
+        Get
+            Return Draviro.My.MyProject.Forms.Menu
+        End Get
+    End Property
+
+    Public Function Text(MessageID As String, ParamArray Pars() As String) As String
+        Dim P(5) As String
+        For i As Integer = 0 To 5
+            P(i) = If(i < Pars.Length, Pars(i), "")
+        Next
+        Return Draviro.Functions.TranslateMessage(MessageID, P(0), P(1), P(2), P(3), P(4), P(5))
+    End Function
+
+    ''' <summary>Starts the sensor stand-in in the folder the program runs in.</summary>
+    Public Sub StartSensor(Optional Options As String = "")
+        StopSensor()
+        Standin = Process.Start(New ProcessStartInfo("mono", "SensorStandin.exe . " & Options) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Environment.CurrentDirectory})
+        Assert.StartsWith("ready", Standin.StandardOutput.ReadLine())
+    End Sub
+
+    Public Sub StopSensor()
+        If Standin IsNot Nothing AndAlso Not Standin.HasExited Then
+            Standin.Kill()
+            Standin.WaitForExit()
+        End If
+        Standin = Nothing
+        For Each Link As String In IO.Directory.GetFiles(Environment.CurrentDirectory, "COM*")
+            IO.File.Delete(Link)
+        Next
+    End Sub
+
+    ''' <summary>Shows the main form as the program does at its start, once per test run.</summary>
+    Public Sub StartProgram()
+        If Closer Is Nothing Then
+            Closer = New Timer With {.Interval = 50}
+            Closer.Start()
+        End If
+        If Not App.Visible Then App.Show()
+        Pump(300)
+    End Sub
+
+    ''' <summary>Connects through the connection tab and waits until the tabs of the level show.</summary>
+    Public Sub Connect()
+        App.Com_Button_Refresh.PerformClick()
+        App.Com_Button_Connect.PerformClick()
+        Assert.True(WaitFor(Function() Draviro.CommConnected And Draviro.ModbusQueue.Count = 0))
+        Pump(300)
+    End Sub
+
+    Public Sub Disconnect()
+        If Draviro.CommConnected Then App.Com_Button_Disconnect.PerformClick()
+        Messages.Clear()
+    End Sub
+
+    Public Sub Pump(Milliseconds As Integer)
+        Dim Watch As Stopwatch = Stopwatch.StartNew()
+        While Watch.ElapsedMilliseconds < Milliseconds
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        End While
+    End Sub
+
+    Public Function WaitFor(Condition As Func(Of Boolean), Optional Milliseconds As Integer = 20000) As Boolean
+        Dim Watch As Stopwatch = Stopwatch.StartNew()
+        While Watch.ElapsedMilliseconds < Milliseconds
+            If Condition() Then Return True
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        End While
+        Return Condition()
+    End Function
+
+    Private Sub Closer_Tick(sender As Object, e As EventArgs) Handles Closer.Tick
+        For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Dialog.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(CStr(Dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog)))
+                Dialog.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+            End If
+        Next
+    End Sub
+End Module

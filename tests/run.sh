@@ -1,0 +1,21 @@
+#!/bin/bash
+# Builds the program, its stand-ins and the tests, then runs the tests under Mono in a virtual
+# X server with the adapter stand-in loaded. Prints "N passed, N failed" from the runner's summary.
+set -eo pipefail
+cd "$(dirname "$0")/.."
+dotnet build tests/Draviro.Tests -c Release -nologo -v q
+out=$PWD/tests/Draviro.Tests/bin/Release/net48
+gcc -shared -fPIC -O2 -o "$out/libftd2xx.so" stubs/ftd2xx/ftd2xx.c -ldl
+runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)
+cd "$out"
+set +e
+MONO_IOMAP=all LD_PRELOAD="$out/libftd2xx.so" xvfb-run -a -s "-screen 0 1280x1024x24" \
+  mono "$runner/xunit.console.exe" Draviro.Tests.dll -parallel none -noshadow "$@" 2>&1 | tee "$out/test-output.txt"
+status=${PIPESTATUS[0]}
+set -e
+summary=$(grep -E "Total: [0-9]+" "$out/test-output.txt" | tail -1)
+total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$summary")
+failed=$(( $(sed -E 's/.*Errors: ([0-9]+).*/\1/' <<<"$summary") + $(sed -E 's/.*Failed: ([0-9]+).*/\1/' <<<"$summary") ))
+skipped=$(sed -E 's/.*Skipped: ([0-9]+).*/\1/' <<<"$summary")
+echo "$((total - failed - skipped)) passed, $failed failed, $skipped skipped"
+exit $status
