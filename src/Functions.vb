@@ -410,9 +410,10 @@ Module Functions
         ParametersTabHoldEvents = False
     End Sub
     Public Sub EnableTabPages(Enable As Boolean)
-        ' The handler is detached while pages are removed and added, so these changes do not run
-        ' it; it is attached again at the end.
+        ' The handlers are detached while pages are removed and added, so these changes do not run
+        ' them; they are attached again at the end.
         RemoveHandler Menu.FactorySettingsTabControl.SelectedIndexChanged, AddressOf FactorySettingsTabControl_SelectedIndexChanged
+        RemoveHandler Menu.MainTabControl.SelectedIndexChanged, AddressOf MainTabControl_SelectedIndexChanged
         Dim Selctedtabindex As Integer
         Selctedtabindex = Menu.MainTabControl.SelectedIndex
         ' All pages are removed first and added back in a fixed order, so the tab order never
@@ -473,6 +474,7 @@ Module Functions
         ' Runs after the rebuild so added pages get their texts in the chosen language.
         ChangeLanguage()
         AddHandler Menu.FactorySettingsTabControl.SelectedIndexChanged, AddressOf FactorySettingsTabControl_SelectedIndexChanged
+        AddHandler Menu.MainTabControl.SelectedIndexChanged, AddressOf MainTabControl_SelectedIndexChanged
 
     End Sub
     ''' <summary>

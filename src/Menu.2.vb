@@ -302,8 +302,7 @@ Partial Public Class Menu
             LogFileIsOpen = False
             LogFileWriter.Close()
         End If
-        ' Form.ActiveForm is Nothing when no form of the application is active.
-        ActiveForm.Text = My.Application.Info.AssemblyName
+        Me.Text = My.Application.Info.AssemblyName
         Com_ErrorMessage.Text = ""
         InitializeModbusArray()
         SetStateDisconnect()

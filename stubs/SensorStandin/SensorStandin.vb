@@ -3,7 +3,7 @@
 ' identify frames, Modbus RTU functions 3 and 6 and the bootloader text protocol as SENSOR.md
 ' describes. Register contents come from sensor-data.txt beside the program.
 ' Usage: mono SensorStandin.exe <folder> [--type 66|67|68] [--lcd] [--level N] [--version X.Y.ZZZ]
-'        [--port N] [--blocks N]
+'        [--port N] [--blocks N] [--oem N]
 Imports System.IO
 Imports System.Runtime.InteropServices
 Imports System.Text
@@ -36,7 +36,7 @@ Module SensorStandin
     Dim Base() As Integer           ' the registers as loaded, for the values computed from them
     Dim UnitValue(2) As Integer     ' present value of units 0..2, before offsets
     Dim Versions As New Dictionary(Of Integer, String), Passwords As New Dictionary(Of Integer, String)
-    Dim SensorType As Integer = 68, Lcd As Boolean, Blocks As Integer = 16
+    Dim SensorType As Integer = 68, Lcd As Boolean, Blocks As Integer = 16, Oem As Integer = 0
     Dim Master As Integer, LinkPath As String
     Dim Clock As Stopwatch = Stopwatch.StartNew()
     Dim SwitchOn As Boolean
@@ -53,6 +53,7 @@ Module SensorStandin
                 Case "--version" : i += 1 : version = args(i)
                 Case "--port" : i += 1 : port = CInt(args(i))
                 Case "--blocks" : i += 1 : Blocks = CInt(args(i))
+                Case "--oem" : i += 1 : Oem = CInt(args(i))
             End Select
         Next
         Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sensor-data.txt"))
@@ -258,7 +259,7 @@ Module SensorStandin
             For k = 0 To 2
                 r(11 + 2 * k) = CByte(words(k) And 255) : r(12 + 2 * k) = CByte(words(k) >> 8)
             Next
-            r(51) = CByte(SensorType) : r(59) = CByte(Reg(70) And 255)
+            r(3) = CByte(Oem) : r(51) = CByte(SensorType) : r(59) = CByte(Reg(70) And 255)
             r(60) = CByte(Reg(71) And 255) : r(61) = CByte(Reg(71) >> 8) : r(62) = CByte(Reg(72) And 255)
         End If
         Send(r)

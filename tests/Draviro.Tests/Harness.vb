@@ -56,15 +56,26 @@ Public Module Harness
 
     ''' <summary>Connects through the connection tab and waits until the tabs of the level show.</summary>
     Public Sub Connect()
-        App.Com_Button_Refresh.PerformClick()
-        App.Com_Button_Connect.PerformClick()
+        Click(App.Com_Button_Refresh)
+        Click(App.Com_Button_Connect)
         Assert.True(WaitFor(Function() Draviro.CommConnected And Draviro.ModbusQueue.Count = 0))
         Pump(300)
     End Sub
 
     Public Sub Disconnect()
-        If Draviro.CommConnected Then App.Com_Button_Disconnect.PerformClick()
+        If Draviro.CommConnected Then Click(App.Com_Button_Disconnect)
         Messages.Clear()
+    End Sub
+
+    ''' <summary>Shows the tab pages that hold the button, as a user does, and clicks it.</summary>
+    Public Sub Click(Target As Button)
+        Dim Parent As Control = Target.Parent
+        While Parent IsNot Nothing
+            If TypeOf Parent Is TabPage Then CType(Parent.Parent, System.Windows.Forms.TabControl).SelectedTab = CType(Parent, TabPage)
+            Parent = Parent.Parent
+        End While
+        Pump(50)
+        Target.PerformClick()
     End Sub
 
     Public Sub Pump(Milliseconds As Integer)
