@@ -7,6 +7,7 @@ Imports System.Reflection
 Public Module Harness
     Public Messages As New List(Of String)
     Public Answers As New Queue(Of DialogResult)
+    ''' <summary>Paths the file and folder dialogs are filled with; Nothing cancels.</summary>
     Public FileAnswers As New Queue(Of String)
     Private WithEvents Closer As Timer
     Private Standin As Process
@@ -101,7 +102,23 @@ Public Module Harness
             If Dialog.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(Dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog)))
                 Dialog.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+            ElseIf Dialog.GetType().Name = "DialogForm" Then
+                Dim Answer As String = If(FileAnswers.Count > 0, FileAnswers.Dequeue(), Nothing)
+                Dim FileDialog As FileDialog = {CType(App.OpenFileDialog1, FileDialog), App.SaveFileDialog1}.FirstOrDefault(Function(Candidate) Field(Candidate, "form") Is Dialog)
+                If FileDialog Is Nothing Then
+                    App.FolderBrowserDialog1.SelectedPath = Answer
+                    Dialog.DialogResult = If(Answer Is Nothing, DialogResult.Cancel, DialogResult.OK)
+                ElseIf Answer Is Nothing Then
+                    CType(Field(FileDialog, "cancelButton"), Button).PerformClick()
+                Else
+                    CType(Field(FileDialog, "fileNameComboBox"), ComboBox).Text = Answer
+                    CType(Field(FileDialog, "openSaveButton"), Button).PerformClick()
+                End If
             End If
         Next
     End Sub
+
+    Private Function Field(Dialog As FileDialog, Name As String) As Object
+        Return GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog)
+    End Function
 End Module
