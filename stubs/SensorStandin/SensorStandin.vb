@@ -165,7 +165,7 @@ Module SensorStandin
         For c = 0 To 2
             Dim basedOn = S(Rec(c) + 3)
             UnitValue(c) = Interp(140 + 40 * c, If(basedOn < 0 OrElse basedOn >= c, raw, UnitValue(basedOn)))
-            Put(Reg(Rec(c)), UnitValue(c) - If(Reg(90) = 1, S(Reg(Rec(c) + 2)), 0))
+            Put(Reg(Rec(c)), UnitValue(c) - If(Reg(90) = 1, S(Rec(c) + 2), 0))
         Next
         Dim active = Rec(Reg(78)), v = S(Reg(active))
         Reg(88) = Reg(active + 4) : Reg(89) = Reg(active + 5)
@@ -288,7 +288,7 @@ Module SensorStandin
         If a = 416 Then Login(v)
         If a = 98 Then
             If v = 1 Then
-                For c = 0 To 2 : Put(Reg(Rec(c) + 2), UnitValue(c)) : Next
+                For c = 0 To 2 : Put(Rec(c) + 2, UnitValue(c)) : Next
             End If
             Reg(98) = 0
         End If
