@@ -1960,7 +1960,8 @@ Module Functions
         FileName = ResourcesPath & TranslateMessage("message051")
         If e.KeyCode = Keys.F1 Then
             If My.Computer.FileSystem.FileExists(FileName) Then
-                Process.Start(FileName)
+                ' Mono's shell execute does not hand a document to the desktop's opener.
+                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", FileName) Else Process.Start(FileName)
             Else
                 MsgBox("HelpFile " & FileName & " is not available")
             End If
