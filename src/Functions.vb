@@ -432,7 +432,9 @@ Module Functions
         Menu.FactorySettingsTabControl.TabPages.Remove(Menu.TabFSCalibrationUnit1)
 
         If Enable = True Then
-            ' The connection page is removed and added again so it always ends up last.
+            ' The connection page is removed and added again so it always ends up last. The focus
+            ' leaves it first: Mono fails selecting a next control when the last page goes.
+            Menu.MainTabControl.Focus()
             Menu.MainTabControl.TabPages.Remove(Menu.TabCommSettings)
             Menu.MainTabControl.TabPages.Add(Menu.TabMeasurement)
             Menu.MainTabControl.TabPages.Add(Menu.TabGeneralSettings)
@@ -1208,16 +1210,15 @@ Module Functions
         Dim indexDeviceName As Integer
 
         If Menu.OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            indexDeviceName = Menu.OpenFileDialog1.FileName.LastIndexOf("\") + 1
+            indexDeviceName = Menu.OpenFileDialog1.FileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1
             If Device = Devicetype.sensor Then
-                ' The chosen file name must start with the device's firmware name filter; a name
-                ' shorter than the filter makes Substring throw.
-                If Menu.OpenFileDialog1.FileName.Substring(indexDeviceName, ActiveSensorDevice.FirmwareNameFilter.Length) <> ActiveSensorDevice.FirmwareNameFilter Then
+                ' The chosen file name must start with the device's firmware name filter.
+                If Not Menu.OpenFileDialog1.FileName.Substring(indexDeviceName).StartsWith(ActiveSensorDevice.FirmwareNameFilter) Then
                     DialogMessage(MessageBoxButtons.OK, "message075")
                     Exit Sub
                 End If
             Else
-                If Menu.OpenFileDialog1.FileName.Substring(indexDeviceName, ActiveLCDDevice.FirmwareNameFilter.Length) <> ActiveLCDDevice.FirmwareNameFilter Then
+                If Not Menu.OpenFileDialog1.FileName.Substring(indexDeviceName).StartsWith(ActiveLCDDevice.FirmwareNameFilter) Then
                     DialogMessage(MessageBoxButtons.OK, "message077")
                     Exit Sub
                 End If
@@ -1399,7 +1400,8 @@ Module Functions
         End If
 
         ' From here each ReadLine waits up to 3 s, and a silent device makes it throw
-        ' TimeoutException, which ends the loop. Otherwise the loop ends only on MSG004.
+        ' TimeoutException, which ends the loop. Otherwise the loop ends only on MSG004 or a
+        ' missing record.
         Com_Port.ReadTimeout = 3000
         Do
             ' Every line must be at least three characters long, and MSG or ERR lines at least
@@ -1456,9 +1458,10 @@ Module Functions
                     Com_Port.WriteLine(FirmwareContents.Substring(OffsetBegin, 43))
                     Application.DoEvents()
                 Else
-                    ' A missing record only shows a message; the loop keeps waiting for the next
-                    ' line from the device.
+                    ' A missing record ends the flash; the device would wait for it in vain.
                     DialogMessage(MessageBoxButtons.OK, "message006")
+                    Com_Port.Close()
+                    Exit Sub
                 End If
             End If
             Menu.Com_Label_FlashStatus.Refresh()
