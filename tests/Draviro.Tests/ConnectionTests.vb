@@ -112,7 +112,7 @@ Public Class ConnectionTests
     End Function
 
     ''' <summary>A pseudo-terminal linked as COM3 that answers every frame with Reply, or nothing.</summary>
-    Private Class SilentPeer
+    Friend Class SilentPeer
         Implements IDisposable
         Private Declare Function posix_openpt Lib "libc" (flags As Integer) As Integer
         Private Declare Function grantpt Lib "libc" (fd As Integer) As Integer
