@@ -26,11 +26,12 @@ Public Module Harness
         Return Draviro.Functions.TranslateMessage(MessageID, P(0), P(1), P(2), P(3), P(4), P(5))
     End Function
 
-    ''' <summary>Starts the sensor stand-in in the folder the program runs in.</summary>
+    ''' <summary>Starts the sensor stand-in in the folder the program runs in; its input is a pipe, so it
+    ''' ends with the test run even when a test leaves it running.</summary>
     Public Sub StartSensor(Optional Options As String = "")
         StopSensor()
         Standin = Process.Start(New ProcessStartInfo("mono", "SensorStandin.exe . " & Options) With {
-            .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Environment.CurrentDirectory})
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True, .WorkingDirectory = Environment.CurrentDirectory})
         Assert.StartsWith("ready", Standin.StandardOutput.ReadLine())
     End Sub
 
