@@ -435,9 +435,7 @@ Module Functions
         Menu.FactorySettingsTabControl.TabPages.Remove(Menu.TabFSCalibrationUnit1)
 
         If Enable = True Then
-            ' The connection page is removed and added again so it always ends up last. The focus
-            ' leaves it first: Mono fails selecting a next control when the last page goes.
-            Menu.MainTabControl.Focus()
+            ' The connection page is removed and added again so it always ends up last.
             Menu.MainTabControl.TabPages.Remove(Menu.TabCommSettings)
             Menu.MainTabControl.TabPages.Add(Menu.TabMeasurement)
             Menu.MainTabControl.TabPages.Add(Menu.TabGeneralSettings)

@@ -197,7 +197,9 @@ Partial Public Class Menu
                 ModbusQueue.Enqueue(New Request With {.RequestType = RequestTypeEnum.Read, .StartAddress = 7, .Length_Value = 1})
                 ModbusQueue.Enqueue(New Request With {.RequestType = RequestTypeEnum.Read, .StartAddress = TechniveauID.Pointer, .Length_Value = 100})
                 ModbusQueue.Enqueue(New Request With {.RequestType = RequestTypeEnum.Read, .StartAddress = 416, .Length_Value = 4})
-                GetAllSensorValues()
+                ' Started after this timer tick: Mono's timer does not tick again while a tick runs,
+                ' and the full read waits for the timer to empty the queue.
+                BeginInvoke(New MethodInvoker(AddressOf GetAllSensorValues))
 
         End Select
     End Sub

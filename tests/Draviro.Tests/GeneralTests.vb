@@ -23,8 +23,8 @@ Public Class GeneralTests
         App.MainTabControl.SelectedTab = App.TabGeneralSettings
         App.GS_TextBox_PassWord.Text = Password
         Click(App.GS_Button_Login)
-        Assert.True(WaitFor(Function() ModbusQueue.Count = 0))
-        Pump(300)
+        Pump(2500)
+        Assert.True(WaitFor(Function() ModbusQueue.Count = 0 And PreviousAccessLevel = ModBusArray(7).AsUShort))
     End Sub
 
     <Fact>
