@@ -416,6 +416,9 @@ Module Functions
         RemoveHandler Menu.MainTabControl.SelectedIndexChanged, AddressOf MainTabControl_SelectedIndexChanged
         Dim Selctedtabindex As Integer
         Selctedtabindex = Menu.MainTabControl.SelectedIndex
+        ' No page is selected while pages are removed and added: Mono keeps a selected index past
+        ' the remaining pages and fails when the focus leaves a removed page.
+        Menu.MainTabControl.SelectedIndex = -1
         ' All pages are removed first and added back in a fixed order, so the tab order never
         ' depends on what was shown before.
         Menu.MainTabControl.TabPages.Remove(Menu.TabCalibration)
@@ -468,8 +471,7 @@ Module Functions
             ' When disabled only the connection page's controls are reset by their tags; the other
             ' main pages are already removed.
             SetTabControlsVisibility(Menu.TabCommSettings)  'reset all tags
-            ' Mono leaves the page that moves into the selected place hidden.
-            Menu.TabCommSettings.Show()
+            Menu.MainTabControl.SelectedTab = Menu.TabCommSettings
         End If
         ' Runs after the rebuild so added pages get their texts in the chosen language.
         ChangeLanguage()

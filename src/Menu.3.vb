@@ -362,10 +362,10 @@ Partial Public Class Menu
                 For Each xmlnode As XmlElement In nodes
                     RegisterNR = CInt(xmlnode.SelectSingleNode("Register").InnerText)
                     RegisterValue = CInt(xmlnode.SelectSingleNode("Value").InnerText)
-                    ' Writeability is checked against the current table. Entries that fail the
-                    ' check are skipped and not counted in Nrwrites.
-                    If ModBusArray(RegisterNR).Writeable Then
-                        SaveRegistervalue(RegisterNR, RegisterValue, False)
+                    ' Writeability and level are checked against the current table. Entries that
+                    ' fail the check are skipped and not counted in Nrwrites. So is the access
+                    ' request 416-419: its key is out of date, and writing it drops the level.
+                    If ModBusArray(RegisterNR).Writeable AndAlso (RegisterNR < 416 Or RegisterNR > 419) AndAlso SaveRegistervalue(RegisterNR, RegisterValue, False) Then
                         Nrwrites += 1
                     End If
                 Next
