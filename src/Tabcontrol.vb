@@ -540,6 +540,7 @@ Module Tabcontrol
             Dim Target As Control = FindControlByName(Menu, Entry.GetAttribute("Name"))
             If Caption IsNot Nothing And Target IsNot Nothing Then Target.Text = Caption.InnerText
         Next
+        SetMeasureButtonAppearance(Menu.GraphTimer.IsRunning)
     End Sub
 
     Public Sub LoadLanguageSelectionItems()

@@ -1,3 +1,7 @@
+Imports Xunit.Abstractions
+
+<Assembly: TestCollectionOrderer("Draviro.Tests.StartFirst", "Draviro.Tests")>
+
 Public Class StartTests
     <Fact>
     Public Sub ProgramStartsWithConnectionTabAndAdapterPort()
@@ -8,4 +12,13 @@ Public Class StartTests
         Assert.Equal(Text("message022"), App.Root_MeasureIndicator.Text)
         Assert.Empty(Messages)
     End Sub
+End Class
+
+''' <summary>Runs the start test first: the program starts once in a test run.</summary>
+Public Class StartFirst
+    Implements ITestCollectionOrderer
+
+    Public Function OrderTestCollections(TestCollections As IEnumerable(Of ITestCollection)) As IEnumerable(Of ITestCollection) Implements ITestCollectionOrderer.OrderTestCollections
+        Return TestCollections.OrderBy(Function(Collection) Not Collection.DisplayName.Contains("StartTests"))
+    End Function
 End Class
