@@ -9,8 +9,9 @@ gcc -shared -fPIC -O2 -o "$out/libftd2xx.so" stubs/ftd2xx/ftd2xx.c -ldl
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48)
 cd "$out"
 set +e
-MONO_IOMAP=all LD_PRELOAD="$out/libftd2xx.so" xvfb-run -a -s "-screen 0 1280x1024x24" \
-  mono "$runner/xunit.console.exe" Draviro.Tests.dll -parallel none -noshadow "$@" 2>&1 | tee "$out/test-output.txt"
+# -verbose names each test as it starts; a run that stalls is ended after 40 minutes.
+MONO_IOMAP=all LD_PRELOAD="$out/libftd2xx.so" timeout -k 30 2400 xvfb-run -a -s "-screen 0 1280x1024x24" \
+  mono "$runner/xunit.console.exe" Draviro.Tests.dll -parallel none -noshadow -verbose "$@" 2>&1 | tee "$out/test-output.txt"
 status=${PIPESTATUS[0]}
 set -e
 summary=$(grep -E "Total: [0-9]+" "$out/test-output.txt" | tail -1)

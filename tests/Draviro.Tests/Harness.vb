@@ -10,6 +10,8 @@ Public Module Harness
     ''' <summary>Paths the file and folder dialogs are filled with; Nothing cancels.</summary>
     Public FileAnswers As New Queue(Of String)
     Private WithEvents Closer As Timer
+    ''' <summary>An exception the program's event handlers let out; Mono would show a modal dialog for it.</summary>
+    Private Failure As Exception
     Private Standin As Process
 
     Public ReadOnly Property App As Draviro.Menu
@@ -32,7 +34,9 @@ Public Module Harness
         StopSensor()
         Standin = Process.Start(New ProcessStartInfo("mono", "SensorStandin.exe . " & Options) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardInput = True, .WorkingDirectory = Environment.CurrentDirectory})
-        Assert.StartsWith("ready", Standin.StandardOutput.ReadLine())
+        Dim Ready As Threading.Tasks.Task(Of String) = Standin.StandardOutput.ReadLineAsync()
+        Assert.True(Ready.Wait(20000), "The sensor stand-in did not start")
+        Assert.StartsWith("ready", Ready.Result)
     End Sub
 
     Public Sub StopSensor()
@@ -51,6 +55,7 @@ Public Module Harness
         If Closer Is Nothing Then
             Closer = New Timer With {.Interval = 50}
             Closer.Start()
+            AddHandler Application.ThreadException, Sub(sender, e) Failure = e.Exception
         End If
         If Not App.Visible Then App.Show()
         Pump(300)
@@ -83,7 +88,7 @@ Public Module Harness
     Public Sub Pump(Milliseconds As Integer)
         Dim Watch As Stopwatch = Stopwatch.StartNew()
         While Watch.ElapsedMilliseconds < Milliseconds
-            Application.DoEvents()
+            DoEvents()
             Threading.Thread.Sleep(5)
         End While
     End Sub
@@ -92,11 +97,21 @@ Public Module Harness
         Dim Watch As Stopwatch = Stopwatch.StartNew()
         While Watch.ElapsedMilliseconds < Milliseconds
             If Condition() Then Return True
-            Application.DoEvents()
+            DoEvents()
             Threading.Thread.Sleep(5)
         End While
         Return Condition()
     End Function
+
+    ''' <summary>Runs the program's events and fails the test with an exception one of them let out.</summary>
+    Private Sub DoEvents()
+        Application.DoEvents()
+        If Failure IsNot Nothing Then
+            Dim Thrown As Exception = Failure
+            Failure = Nothing
+            Throw New InvalidOperationException("The program failed: " & Thrown.Message, Thrown)
+        End If
+    End Sub
 
     Private Sub Closer_Tick(sender As Object, e As EventArgs) Handles Closer.Tick
         For Each Dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
