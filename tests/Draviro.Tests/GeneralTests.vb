@@ -106,7 +106,7 @@ Public Class GeneralTests
 
     <Fact>
     Public Sub F1OpensTheHelpFileOfTheLanguageOrSaysItIsMissing()
-        Dim Opener As String = IO.Path.Combine(Environment.CurrentDirectory, "opener")
+        Dim Opener As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString())
         IO.Directory.CreateDirectory(Opener)
         IO.File.WriteAllText(IO.Path.Combine(Opener, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > """ & Opener & "/opened""" & vbLf)
         Environment.SetEnvironmentVariable("PATH", Opener & ":" & Environment.GetEnvironmentVariable("PATH"))
@@ -115,11 +115,11 @@ Public Class GeneralTests
         PressF1()
         Assert.True(WaitFor(Function() IO.File.Exists(Opener & "/opened"), 5000))
         Assert.Equal(ResourcesPath & "Help_English.html", IO.File.ReadAllText(Opener & "/opened").Trim())
-        IO.File.Move(ResourcesPath & "Help_English.html", Opener & "/help")
+        IO.File.Move(ResourcesPath & "Help_English.html", ResourcesPath & "help")
         Try
             PressF1()
         Finally
-            IO.File.Move(Opener & "/help", ResourcesPath & "Help_English.html")
+            IO.File.Move(ResourcesPath & "help", ResourcesPath & "Help_English.html")
         End Try
         Assert.Equal({"HelpFile " & ResourcesPath & "Help_English.html is not available"}, Messages)
     End Sub
