@@ -3,16 +3,10 @@ Imports Draviro
 
 ''' <summary>Jobs 19-21: CDU, unit 0 and unit 1 calibration against the sensor stand-in.</summary>
 Public Class CalibrationTests
-    Implements IDisposable
+    Inherits ProgramTest
 
     Public Sub New()
-        StartSensor("--level 4")
-        StartProgram()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Disconnect()
-        StopSensor()
+        MyBase.New("--level 4")
     End Sub
 
     ''' <summary>Shows the page, as a user does, and waits until its table has been read.</summary>

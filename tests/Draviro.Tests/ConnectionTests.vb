@@ -2,17 +2,7 @@ Imports System.Runtime.InteropServices
 Imports Draviro
 
 Public Class ConnectionTests
-    Implements IDisposable
-
-    Public Sub New()
-        StartSensor()
-        StartProgram()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Disconnect()
-        StopSensor()
-    End Sub
+    Inherits ProgramTest
 
     <Fact>
     Public Sub RefreshListsTheAdapterAndWithoutOneDisablesConnectAndFlash()

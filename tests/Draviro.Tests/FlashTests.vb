@@ -1,17 +1,7 @@
 Imports Draviro
 
 Public Class FlashTests
-    Implements IDisposable
-
-    Public Sub New()
-        StartSensor()
-        StartProgram()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Disconnect()
-        StopSensor()
-    End Sub
+    Inherits ProgramTest
 
     ''' <summary>An Intel HEX file of 16-byte records, block n at address n * 16, without block Missing,
     ''' in a new folder: the program keeps the files it flashed open.</summary>

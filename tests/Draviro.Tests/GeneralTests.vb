@@ -2,17 +2,11 @@ Imports System.Reflection
 Imports Draviro
 
 Public Class GeneralTests
-    Implements IDisposable
+    Inherits ProgramTest
 
-    Public Sub New()
-        StartSensor()
-        StartProgram()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         Draviro.My.Settings.Language = "English"
-        Disconnect()
-        StopSensor()
+        MyBase.Dispose()
     End Sub
 
     Private Function Pages() As String()

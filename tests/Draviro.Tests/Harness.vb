@@ -138,3 +138,19 @@ Public Module Harness
         Return GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog)
     End Function
 End Module
+
+''' <summary>A test class that runs against the program and a sensor stand-in started with the given options;
+''' it disconnects and stops the stand-in after each test.</summary>
+Public MustInherit Class ProgramTest
+    Implements IDisposable
+
+    Protected Sub New(Optional SensorOptions As String = "")
+        StartSensor(SensorOptions)
+        StartProgram()
+    End Sub
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        Disconnect()
+        StopSensor()
+    End Sub
+End Class

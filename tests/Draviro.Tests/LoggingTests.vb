@@ -1,20 +1,17 @@
 Imports Draviro
 
 Public Class LoggingTests
-    Implements IDisposable
+    Inherits ProgramTest
     Private ReadOnly Folder As String = IO.Path.Combine(Environment.CurrentDirectory, "logs")
 
     Public Sub New()
         If IO.Directory.Exists(Folder) Then IO.Directory.Delete(Folder, True)
         IO.Directory.CreateDirectory(Folder)
-        StartSensor()
-        StartProgram()
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         App.DataExp_CheckBox_EnableLogging.Checked = False
-        Disconnect()
-        StopSensor()
+        MyBase.Dispose()
     End Sub
 
     Private Sub ChooseFolder(Prefix As String)

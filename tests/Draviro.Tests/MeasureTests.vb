@@ -1,18 +1,15 @@
 Imports Draviro
 
 Public Class MeasureTests
-    Implements IDisposable
+    Inherits ProgramTest
 
     Public Sub New()
-        StartSensor()
-        StartProgram()
         Connect()
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         If App.Button_RunStop.Visible Then Click(App.Button_RunStop)
-        Disconnect()
-        StopSensor()
+        MyBase.Dispose()
     End Sub
 
     Private Function Measurements() As Double()

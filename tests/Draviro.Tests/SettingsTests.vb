@@ -3,16 +3,10 @@ Imports System.Reflection
 Imports Draviro
 
 Public Class SettingsTests
-    Implements IDisposable
+    Inherits ProgramTest
 
     Public Sub New()
-        StartSensor("--level 3")
-        StartProgram()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Disconnect()
-        StopSensor()
+        MyBase.New("--level 3")
     End Sub
 
     ''' <summary>Types the text into the field and leaves it; False when the focus has to stay.</summary>
