@@ -32,7 +32,7 @@ Module Tabcontrol
                 EnterTabParameters()
             Case Menu.MainTabControl.TabPages.IndexOf(Menu.TabCalibration)
                 EnterTabCalibrationCDU()
-            Case Menu.FactorySettingsTabControl.TabPages.IndexOf(Menu.TabSensorID)
+            Case Menu.MainTabControl.TabPages.IndexOf(Menu.TabSensorID)
                 EnterTabSensorID()
         End Select
 

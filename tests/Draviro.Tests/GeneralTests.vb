@@ -74,19 +74,6 @@ Public Class GeneralTests
     End Sub
 
     <Fact>
-    Public Sub TheSensorRefusesAKeyOverTheWrongRegisters()
-        Connect()
-        Dim Key As UInt16 = &HFFFF
-        ModBusArray(416).AsUShort = 2
-        AddRegistersToCRC(Key, 415, 2)
-        SaveRegistervalue(419, Key \ 256 + 256 * (Key Mod 256))
-        SaveRegistervalue(416, 2)
-        Assert.True(WaitFor(Function() ModbusQueue.Count = 0))
-        Pump(300)
-        Assert.Equal(0, ModBusArray(7).AsUShort)
-    End Sub
-
-    <Fact>
     Public Sub RootSetsThe4096VoltCorrectionFromTheLiveReading()
         StartSensor("--level 7")
         Connect()

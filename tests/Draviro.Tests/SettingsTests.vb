@@ -37,6 +37,12 @@ Public Class SettingsTests
         Assert.Equal("TANK-01", App.ID_TextBox_SensorTagNr_Current.Text)
         Leave(App.ID_TextBox_SensorTagNr_Current, "TANK-02")
         Assert.Equal(Text("message013"), App.ID_Label_Synchronised.Text)
+        App.MainTabControl.SelectedTab = App.TabMeasurement
+        App.MainTabControl.SelectedTab = App.TabSensorID
+        Settle()
+        Assert.Equal("TANK-01", App.ID_TextBox_SensorTagNr_Current.Text)
+        Assert.Equal(Text("message012"), App.ID_Label_Synchronised.Text)
+        Leave(App.ID_TextBox_SensorTagNr_Current, "TANK-02")
         Click(App.ID_Button_SaveSensorId)
         Settle()
         Assert.Equal("TANK-02", RegToString(SensorTagNr.Pointer, 15))
