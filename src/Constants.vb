@@ -1369,7 +1369,7 @@ Module Constants
     Public Const RI_352 As Integer = 352
     Public Const RI_353 As Integer = 353
     Public Const RI_354 As Integer = 354
-    Public Const RI_365 As Integer = 355
+    Public Const RI_355 As Integer = 355
     Public Const RI_356 As Integer = 356
     Public Const RI_357 As Integer = 357
     Public Const RI_358 As Integer = 358

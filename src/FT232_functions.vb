@@ -130,7 +130,8 @@ Public Module FT232_functions
                 Return False
             End If
         End If
-        Com_Port.Close()
+        ' No port was ever opened when the first power toggle failed.
+        If Com_Port IsNot Nothing Then Com_Port.Close()
         ' Also rejects a reply whose byte 51 is not a known type.
         If Not [Enum].IsDefined(GetType(PossibleBootloaderTypes), Globals.SensorType) Then Return False
         If Globals.SensorOEM <> OEMNumber.TORSAREL Then
@@ -148,14 +149,15 @@ Public Module FT232_functions
     End Function
 
     ''' <summary>
-    ''' Differs from FT232_Switch_ON only in the mask byte. The adapter is closed here only when
-    ''' SetBitMode succeeds.
+    ''' Differs from FT232_Switch_ON only in the mask byte. The adapter is closed again whether
+    ''' SetBitMode succeeds or not.
     ''' </summary>
     Public Function FT232_Switch_OFF() As Boolean
         FT232_Open_ByIndex()
         FT_Status = FT_SetBitMode(FT_Handle, &HF8, &H20)
         If FT_Status <> FT_OK Then
             DialogMessage(vbOKOnly, "message016")
+            FT_Close(FT_Handle)
             Return False
         Else
             FT232_Close()
@@ -167,6 +169,7 @@ Public Module FT232_functions
         FT_Status = FT_SetBitMode(FT_Handle, &HF0, &H20)
         If FT_Status <> FT_OK Then
             DialogMessage(vbOKOnly, "message017")
+            FT_Close(FT_Handle)
             Return False
         Else
             FT232_Close()
@@ -244,15 +247,15 @@ Public Module FT232_functions
         Return ReadComPort(CRC_OK)
     End Function
     ''' <summary>
-    ''' Reads until 256 bytes have arrived or a 100 ms gap occurs. The timeout is the normal end of
-    ''' a frame. The 100 ms ReadTimeout stays in force for later reads.
+    ''' Reads until 255 bytes, the most CRC_16 covers, have arrived or a 100 ms gap occurs. The
+    ''' timeout is the normal end of a frame. The 100 ms ReadTimeout stays in force for later reads.
     ''' </summary>
     Public Function ReadComPort(ByRef CRC_OK As Boolean) As Byte() 'Everything returned if the CRC is OK or not
-        Dim Comresponse(256) As Byte
+        Dim Comresponse(254) As Byte
         Dim BytesCount As Integer
         Dim BytesRead As Integer
         Dim TotalBytes As Integer
-        Dim Bytestoread As Integer = 256
+        Dim Bytestoread As Integer = 255
 
         CRC_OK = False
         Com_Port.ReadTimeout = 100
@@ -275,7 +278,7 @@ Public Module FT232_functions
     ''' <summary>
     ''' Sends a Modbus function 3 request for NrOfRegisters registers starting at StartRegister.
     ''' Start and count are sent high byte first. Returns the register bytes, or an all-zero array
-    ''' when the CRC fails.
+    ''' when the CRC fails or the reply is too short.
     ''' </summary>
     Public Function RequestData(StartRegister As UInt16, NrOfRegisters As Byte, ByRef CRC_OK As Boolean) As Byte()
         Dim ReadRequest(5) As Byte
@@ -290,11 +293,13 @@ Public Module FT232_functions
         ReadRequest(4) = CByte(NrOfRegisters \ &H100)
         ReadRequest(5) = CByte(NrOfRegisters Mod &H100)
         ModbusDataArray = PerformModbusRequest(ReadRequest, CRC_OK)
+        ' A shorter reply, such as an exception reply, holds no register data.
+        If ModbusDataArray.Length < 5 + 2 * NrOfRegisters Then CRC_OK = False
         If CRC_OK Then
             For BitCount = 0 To (NrOfRegisters - 1)
                 ' Reply data starts at offset 3, after the address, function and byte count. Each
                 ' register is high byte first, so &H01 &H2C gives 300.
-                Globals.ModBusArray(StartRegister + BitCount).AsShort = CShort(ModbusDataArray(4 + (BitCount * 2)) + &H100 * ModbusDataArray(3 + (BitCount * 2)))
+                Globals.ModBusArray(StartRegister + BitCount).AsUShort = CUShort(ModbusDataArray(4 + (BitCount * 2)) + &H100 * ModbusDataArray(3 + (BitCount * 2)))
             Next
             Array.Copy(ModbusDataArray, 3, Comresponse, 0, 2 * NrOfRegisters)
         End If

@@ -460,8 +460,9 @@ Module Functions
             End If
 
             ' The old index is applied to the rebuilt list, so the same position stays selected,
-            ' which may now hold another page.
-            If Menu.MainTabControl.TabPages.Contains(Menu.MainTabControl.TabPages(Selctedtabindex)) Then
+            ' which may now hold another page. Past the end of the shorter list the connection
+            ' page is selected.
+            If Selctedtabindex < Menu.MainTabControl.TabPages.Count Then
                 Menu.MainTabControl.SelectedIndex = Menu.MainTabControl.TabPages.IndexOf(Menu.MainTabControl.TabPages(Selctedtabindex))
             Else
                 Menu.MainTabControl.SelectedIndex = Menu.MainTabControl.TabPages.IndexOf(Menu.TabCommSettings)
@@ -568,7 +569,7 @@ Module Functions
             Datagrid(1, i).Style.BackColor = Color.Red
             MessageLabel.Text = TranslateMessage("message061")
             Return False
-        ElseIf Datagrid(2, i).Value * SensorUnits(0).Factor > 32767 Or Datagrid(2, i).Value * SensorUnits(0).Factor < -32766 Then   'test big slope....
+        ElseIf Datagrid(2, i).Value * SensorUnits(CurrentBasedonUnitNumber).Factor > 32767 Or Datagrid(2, i).Value * SensorUnits(CurrentBasedonUnitNumber).Factor < -32766 Then   'test big slope....
             Datagrid(2, i).Style.BackColor = Color.Red
             MessageLabel.Text = TranslateMessage("message061")
             Return False
@@ -1224,7 +1225,7 @@ Module Functions
                 End If
             End If
 
-            My.Computer.FileSystem.OpenTextFileReader(Menu.OpenFileDialog1.FileName)
+            My.Computer.FileSystem.OpenTextFileReader(Menu.OpenFileDialog1.FileName).Close()
             ' The whole file is kept as text; the block loop below searches it for records.
             FirmwareContents = System.IO.File.ReadAllText(Menu.OpenFileDialog1.FileName)
         Else
@@ -1282,12 +1283,14 @@ Module Functions
         FT_Status = FT_ResetDevice(FT_Handle)
         If FT_Status <> FT_OK Then
             DialogMessage(MessageBoxButtons.OK, "message015")
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
         FT_Status = FT_Purge(FT_Handle, FT_PURGE_RX Or FT_PURGE_TX)
         If FT_Status <> FT_OK Then
             DialogMessage(MessageBoxButtons.OK, "message015")
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
@@ -1295,6 +1298,7 @@ Module Functions
         FT_Status = FT_SetBaudRate(FT_Handle, 57600)
         If FT_Status <> FT_OK Then
             DialogMessage(MessageBoxButtons.OK, "message015")
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
@@ -1302,6 +1306,7 @@ Module Functions
         FT_Status = FT_SetDataCharacteristics(FT_Handle, FT_DATA_BITS_8, FT_STOP_BITS_1, FT_PARITY_NONE)
         If FT_Status <> FT_OK Then
             DialogMessage(MessageBoxButtons.OK, "message015")
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
@@ -1309,6 +1314,7 @@ Module Functions
         FT_Status = FT_SetFlowControl(FT_Handle, FT_FLOW_NONE, 0, 0)
         If FT_Status <> FT_OK Then
             DialogMessage(MessageBoxButtons.OK, "message015")
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
@@ -1316,6 +1322,7 @@ Module Functions
         FT_Status = FT_GetComPortNumber(FT_Handle, Com_PortSc)
         If FT_Status <> FT_OK Then
             DialogMessage(MessageBoxButtons.OK, "message015")
+            FT_Close(FT_Handle)
             Exit Sub
         End If
 
@@ -1325,6 +1332,7 @@ Module Functions
 
         If FT_Status <> FT_OK Then
             DialogMessage(MessageBoxButtons.OK, "message016")
+            FT_Close(FT_Handle)
             Exit Sub
         End If
         ' Mode &H20 is the D2XX CBUS bit-bang mode: the upper nibble of the mask selects which
@@ -1338,6 +1346,7 @@ Module Functions
 
         If FT_Status <> FT_OK Then
             DialogMessage(MessageBoxButtons.OK, "message017")
+            FT_Close(FT_Handle)
             Exit Sub
         End If
         ' The D2XX handle is released here; from now on the device is reached through the COM port
@@ -1378,6 +1387,7 @@ Module Functions
                 End While
                 If FoundLCD = False Then 'LCD Must first be powerdowned before flashing sensor
                     DialogMessage(MessageBoxButtons.OK, "message074")
+                    Com_Port.Close()
                     Exit Sub
                 End If
             End If
@@ -1400,13 +1410,18 @@ Module Functions
         End If
 
         ' From here each ReadLine waits up to 3 s, and a silent device makes it throw
-        ' TimeoutException, which ends the loop. Otherwise the loop ends only on MSG004 or a
-        ' missing record.
+        ' TimeoutException, which closes the port and ends the loop. Otherwise the loop ends only
+        ' on MSG004 or a missing record.
         Com_Port.ReadTimeout = 3000
         Do
             ' Every line must be at least three characters long, and MSG or ERR lines at least
             ' six, or the Substring calls throw.
-            Entry = Com_Port.ReadLine()
+            Try
+                Entry = Com_Port.ReadLine()
+            Catch ex As TimeoutException
+                Com_Port.Close()
+                Throw
+            End Try
             'if 'MSG00x or 'ERR002 check if there is error of warningmessage
             If Entry.Substring(0, 3) = "MSG" Or Entry.Substring(0, 3) = "ERR" Then
                 DeviceDescription = Entry.Substring(0, 6)
@@ -1594,6 +1609,7 @@ Module Functions
         SaveRegistervalue(CurrentLoopFailureValue.Pointer, ModBusArray(CurrentLoopFailureValueF.Pointer).AsShort)
 
         SaveRegistervalue(MODBUSBaudRate.Pointer, ModBusArray(MODBUSBaudRateF.Pointer).AsUShort)
+        SaveRegistervalue(MODBUSParity.Pointer, ModBusArray(MODBUSParityF.Pointer).AsUShort)
         SaveRegistervalue(MODBUSAddress.Pointer, ModBusArray(MODBUSAddressF.Pointer).AsUShort)
 
 

@@ -245,20 +245,19 @@ Partial Public Class Menu
 
             Sensorversion = RegToString(FirmwareID.Pointer, 5)
             ' The first two dot-separated parts must match exactly. Later parts only raise the
-            ' message when the desired part is greater, and they are compared as text, so "9"
-            ' counts as greater than "10". A sensor version with fewer parts than the desired one
-            ' makes the index go out of range.
+            ' message when the desired part is greater, compared as numbers, so "10" counts as
+            ' greater than "9". A sensor version with fewer parts than the desired one raises it too.
             Dim SensorVersionArray() As String = Sensorversion.Split(CType(".", Char))
             Dim DesiredVersionArray() As String = ActiveSensorDevice.DesiredFirmwareVersion.Split(CType(".", Char))
             Dim i As Integer = 0
             For Each str As String In DesiredVersionArray
                 If i <= 1 Then
-                    If str <> SensorVersionArray(i) Then
+                    If i >= SensorVersionArray.Length OrElse str <> SensorVersionArray(i) Then
                         DialogMessage(MessageBoxButtons.OK, "message052", ActiveSensorDevice.DesiredFirmwareVersion, Sensorversion, Nothing, Nothing, "", "")
                         Exit For
                     End If
                 Else
-                    If str > SensorVersionArray(i) Then
+                    If i >= SensorVersionArray.Length OrElse Val(str) > Val(SensorVersionArray(i)) Then
                         DialogMessage(MessageBoxButtons.OK, "message052", ActiveSensorDevice.DesiredFirmwareVersion, Sensorversion, Nothing, Nothing, "", "")
                         Exit For
                     End If
@@ -358,7 +357,7 @@ Partial Public Class Menu
         Select Case GS_TextBox_PassWord.Text
             Case "PassWord1"
                 SaveRegistervalue(416, 1, False)
-            Case "4812"
+            Case My.Settings.ServicePassword
                 ' The local copy is set first so the CRC covers the new level.
                 ModBusArray(416).AsUShort = AccessLevelValue.Service
                 AddRegistersToCRC(CRC_Byte, 416, 2)
@@ -366,7 +365,7 @@ Partial Public Class Menu
                 CRC_Byte = CRC_Byte \ 256 + 256 * (CRC_Byte Mod 256) ' Swap hi/low-byte
                 SaveRegistervalue(419, CRC_Byte, False)
                 SaveRegistervalue(416, CInt(AccessLevelValue.Service), False)
-            Case "0916"
+            Case My.Settings.ResellerPassword
                 ' At this level the CRC also covers the four SensorID registers before 416-417.
                 AddRegistersToCRC(CRC_Byte, SensorID.Pointer, 4)
                 ModBusArray(416).AsUShort = AccessLevelValue.Reseller

@@ -113,7 +113,7 @@ Partial Public Class Menu
                     End If
                 End If
             ElseIf TypeOf Sender Is CheckBox Then
-                If Sender.checked <> ModBusArray(Sender.tag.Pointer).AsUShort Then TextValidate = False
+                If Sender.checked <> CBool(ModBusArray(Sender.tag.Pointer).AsUShort) Then TextValidate = False
             End If
 
             ' Only the label of the sender's prefix group is updated. Names starting with anything
@@ -289,9 +289,9 @@ Partial Public Class Menu
         ' checked, green otherwise.
         Dim rect As New Rectangle(e.ClipRectangle.X + 1, e.ClipRectangle.Y + 1, 10, 10)
         If sender.Checked = True Then
-            e.Graphics.FillRectangle(New SolidBrush(Color.Red), rect.X, rect.Y, rect.Width, rect.Height)
+            e.Graphics.FillRectangle(Brushes.Red, rect.X, rect.Y, rect.Width, rect.Height)
         Else
-            e.Graphics.FillRectangle(New SolidBrush(Color.Green), rect.X, rect.Y, rect.Width, rect.Height)
+            e.Graphics.FillRectangle(Brushes.Green, rect.X, rect.Y, rect.Width, rect.Height)
         End If
 
     End Sub

@@ -59,6 +59,22 @@ Namespace My
                 Me("Language") = Value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("4812")>
+        Public ReadOnly Property ServicePassword() As String
+            Get
+                Return CType(Me("ServicePassword"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("0916")>
+        Public ReadOnly Property ResellerPassword() As String
+            Get
+                Return CType(Me("ResellerPassword"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),

@@ -31,9 +31,12 @@ Public Class ConnectionTests
 
     <Fact>
     Public Sub ConnectWarnsWhenTheFirmwareDiffers()
-        StartSensor("--version 2.5.000")
-        Connect()
-        Assert.Equal({Text("message052", "2.6.000", "2.5.000")}, Messages)
+        For Each Version As String In {"2.5.000", "2.6"}
+            StartSensor("--version " & Version)
+            Connect()
+            Assert.Equal({Text("message052", "2.6.000", Version)}, Messages)
+            Disconnect()
+        Next
     End Sub
 
     <Fact>
@@ -46,6 +49,10 @@ Public Class ConnectionTests
             Assert.False(CommConnected)
             Assert.True(App.Com_Button_Connect.Enabled)
         End Using
+        Messages.Clear()
+        Com_Port = Nothing  ' as at the program's start, before any port was opened
+        App.Com_Button_Connect.PerformClick()   ' the adapter is unplugged now
+        Assert.Equal({Text("message004"), Text("message016"), Text("message062")}, Messages)
     End Sub
 
     <Fact>

@@ -4,7 +4,7 @@ Public Class FlashTests
     Inherits ProgramTest
 
     ''' <summary>An Intel HEX file of 16-byte records, block n at address n * 16, without block Missing,
-    ''' in a new folder: the program keeps the files it flashed open.</summary>
+    ''' in a new folder.</summary>
     Private Function Firmware(Name As String, Blocks As Integer, Optional Missing As Integer = -1) As String
         Dim Lines As New List(Of String)
         For n As Integer = 0 To Blocks - 1

@@ -66,6 +66,11 @@ Public Class GeneralTests
         LogIn("0916")
         Assert.Equal(3, ModBusArray(7).AsUShort)
         Assert.Contains("TabFactorySettings", Pages())
+        App.MainTabControl.SelectedTab = App.TabFactorySettings
+        SaveRegistervalue(416, 0, False)    ' the sensor falls back to level 0 while the last tab is open
+        Assert.True(WaitFor(Function() ModbusQueue.Count = 0 And PreviousAccessLevel = 0))
+        Assert.Same(App.TabCommSettings, App.MainTabControl.SelectedTab)
+        LogIn("0916")
         LogIn("PassWord1")
         Assert.Equal(1, ModBusArray(7).AsUShort)
         LogIn("wrong")

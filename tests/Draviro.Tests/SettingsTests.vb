@@ -69,6 +69,10 @@ Public Class SettingsTests
         Assert.Equal("40.0", App.PAR_TextBox_SwitchOffLevel.Text)
         App.PAR_CheckBox_ExtraDigit.Checked = True
         Assert.Equal("60.50", App.PAR_TextBox_SwitchOnLevel.Text)
+        Click(App.PAR_Button_SaveValues)
+        Settle()
+        Assert.True(Leave(App.PAR_CheckBox_ExtraDigit, App.PAR_CheckBox_ExtraDigit.Text))
+        Assert.Equal(Text("message012"), App.PAR_Label_Synchronised.Text)
         Assert.Empty(Messages)
     End Sub
 
