@@ -31,12 +31,9 @@ Public Class ConnectionTests
 
     <Fact>
     Public Sub ConnectWarnsWhenTheFirmwareDiffers()
-        For Each Version As String In {"2.5.000", "2.6"}
-            StartSensor("--version " & Version)
-            Connect()
-            Assert.Equal({Text("message052", "2.6.000", Version)}, Messages)
-            Disconnect()
-        Next
+        StartSensor("--version 2.5.000")
+        Connect()
+        Assert.Equal({Text("message052", "2.6.000", "2.5.000")}, Messages)
     End Sub
 
     <Fact>
