@@ -46,16 +46,10 @@ Public Module FT232_functions
         Menu.Com_InfoMessage.Refresh()
         Dim ReadLcdArray() As Byte = {&H2, &H64, &H1}    'for a (green) LCD request 1, read all data
         Dim ReadPasswordArray() As Byte = {&H2, &H64, &H2}      'for a (green) LCD request 2, read password
-        Dim ReadDateArray() As Byte = {&H2, &H64, &H3}           'for a (green) LCD request 3, read date od last calibration
         Dim ReadSensorArray() As Byte = {&H1, &H64, &H1}        'for a (blue) sensor request 1, read all data
-        Dim ReadReflectionArray() As Byte = {&H1, &H64, &H2}      'for a (blue) sensor request 2
-        Dim ReadNTUarray() As Byte = {&H1, &H64, &H3}           'for a (blue) sensor request 3
         Dim IsCRCok As Boolean
         'klc message = 07 64 01 00 00 00 00 46 01 00 01 00 01 00 00 00 00 00 00 00 00 00 00 00 00 00 01 00 c8 01 bc 02 c8 00 0a 00 64 00 c8 00 00 00 00 00 00 01 01 00 02 02 02 02 02 02 02 02 02 02 03 00 00 00 00 f2 00 60 12 
         'sensor message = 06 64 01 44 00 43 00 42 01 00 01 00 01 00 00 00 00 00 00 00 00 00 00 00 00 00 00 00 64 00 14 01 2c 00 88 03 64 00 00 00 00 00 00 00 00 00 02 04 06 00 00 00 00 08 00 00 00 02 13 88 
-
-        'Set all register values to 0 in order to see if they have been initialised
-        Dim ResetRegisterValue As New RegisterValue With {.Factor = 0, .IsNumeric = True, .MaxValue = 0.0, .MinValue = 0.0, .Pointer = 0, .Precision = 0, .Unit = " "}
 
         'First set the global variables SensorType, SensorUnits and sensorOEM to zero in order to be able to scan if it has been initialised in the end
         Globals.SensorType = 0
@@ -117,7 +111,7 @@ Public Module FT232_functions
                         Globals.SensorUnitsBits = SensorResponse(15) + 256 * SensorResponse(16)
                         Globals.SensorOEM = SensorResponse(3)
                         'Read the COM settings
-                        Menu.Comm.BaudRate = CInt(SensorResponse(60) + SensorResponse(61) * 256) * 10
+                        Menu.Comm.BaudRate = (SensorResponse(60) + SensorResponse(61) * 256) * 10
                         Menu.Comm.ModbusAddress = SensorResponse(59)
                         Menu.Comm.Parity = SensorResponse(62)
                     End If
@@ -211,18 +205,16 @@ Public Module FT232_functions
     ''' a larger length throws OverflowException.
     ''' </summary>
     Public Function CRC_16(ByVal ByteArray() As Byte, ByVal ArrayLength As Byte) As UInt16
-        Dim CRC_High_Byte As Byte
         Dim ByteCounter As Integer
         Dim BitCounter As Integer
 
         CRC_16 = &HFFFF
         For ByteCounter = 0 To ArrayLength - 1
-            CRC_High_Byte = ByteArray(ByteCounter)
-            CRC_16 = CRC_16 Xor CRC_High_Byte
+            CRC_16 = CRC_16 Xor ByteArray(ByteCounter)
             For BitCounter = 1 To 8
                 If (CRC_16 And &H1) Then
                     CRC_16 = CRC_16 >> 1
-                    CRC_16 = CRC_16 Xor &HA001
+                    CRC_16 = CRC_16 Xor CRCPolynomial
                 Else
                     CRC_16 = CRC_16 >> 1
                 End If
@@ -282,7 +274,7 @@ Public Module FT232_functions
     ''' </summary>
     Public Function RequestData(StartRegister As UInt16, NrOfRegisters As Byte, ByRef CRC_OK As Boolean) As Byte()
         Dim ReadRequest(5) As Byte
-        Dim BitCount As Integer
+        Dim RegisterIndex As Integer
         Dim Comresponse(0 To (2 * NrOfRegisters - 1)) As Byte
         Dim ModbusDataArray As Byte()
         ReadRequest(0) = Globals.ModBusArray(Constants.MODBUSAddress.Pointer).AsUShort
@@ -296,10 +288,10 @@ Public Module FT232_functions
         ' A shorter reply, such as an exception reply, holds no register data.
         If ModbusDataArray.Length < 5 + 2 * NrOfRegisters Then CRC_OK = False
         If CRC_OK Then
-            For BitCount = 0 To (NrOfRegisters - 1)
+            For RegisterIndex = 0 To (NrOfRegisters - 1)
                 ' Reply data starts at offset 3, after the address, function and byte count. Each
                 ' register is high byte first, so &H01 &H2C gives 300.
-                Globals.ModBusArray(StartRegister + BitCount).AsUShort = CUShort(ModbusDataArray(4 + (BitCount * 2)) + &H100 * ModbusDataArray(3 + (BitCount * 2)))
+                Globals.ModBusArray(StartRegister + RegisterIndex).AsUShort = CUShort(ModbusDataArray(4 + (RegisterIndex * 2)) + &H100 * ModbusDataArray(3 + (RegisterIndex * 2)))
             Next
             Array.Copy(ModbusDataArray, 3, Comresponse, 0, 2 * NrOfRegisters)
         End If

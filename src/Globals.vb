@@ -50,7 +50,7 @@ Public Module Globals
     ''' <summary>
     ''' The calibration table as last read from the sensor, rows 1 to 10.
     ''' </summary>
-    Public CalMirrorTable(10) As CalibrationPoint
+    Public CalMirrorTable(MaxNumberOfCalibrationPoints) As CalibrationPoint
 
     Public XMLData As New MSXML2.DOMDocument60
     Public XMLTranslate As New Xml.XmlDocument
