@@ -29,13 +29,13 @@ Module Functions
     Public Function HasAccess(RefRegister As Integer, write_NOTRead As Boolean) As Boolean
         Dim Result As Boolean
         If write_NOTRead = True Then    'writing
-            If ModBusArray(7).AsUShort >= ModBusArray(RefRegister).WriteAccess Then
+            If ModBusArray(RI_CurAccessLevel).AsUShort >= ModBusArray(RefRegister).WriteAccess Then
                 Result = True
             Else
                 Result = False
             End If
         Else            'reading
-            If ModBusArray(7).AsUShort >= ModBusArray(RefRegister).ReadAccess Then
+            If ModBusArray(RI_CurAccessLevel).AsUShort >= ModBusArray(RefRegister).ReadAccess Then
                 Result = True
             Else
                 Result = False
@@ -167,7 +167,7 @@ Module Functions
             ' eight rounds use up the byte.
             CRCValue = CRCValue >> 1
             If LSBIsHigh Then
-                CRCValue = CRCValue Xor &HA001
+                CRCValue = CRCValue Xor CRCPolynomial
             End If
         Next
         Return True
@@ -285,7 +285,7 @@ Module Functions
     End Sub
 
     Public Sub UpdateGeneralSettingsFields()
-        Menu.GS_TextBox_AccessLevel.Text = [Enum].GetName(GetType(AccessLevelValue), ModBusArray(7).AsUShort)
+        Menu.GS_TextBox_AccessLevel.Text = [Enum].GetName(GetType(AccessLevelValue), ModBusArray(RI_CurAccessLevel).AsUShort)
         ' 32-bit counters are split over two registers as high word × 65536 + low word: high 1 and
         ' low 5 give 65541.
         Dim SecondsUp = &H10000 * ModBusArray(SecondsUp_HighWord.Pointer).AsUShort + ModBusArray(SecondsUp_LowWord.Pointer).AsUShort
@@ -306,8 +306,8 @@ Module Functions
         Menu.GS_TextBox_PCBTemp.Text = ConstructFieldValue(TC74Temp, ModBusArray(TC74Temp.Pointer).AsShort)
         ' BitConverter puts the low byte first on little-endian Windows, so BitArray index n is
         ' register bit n.
-        Dim ErrorBits = New BitArray(BitConverter.GetBytes(ModBusArray(21).AsUShort))
-        Dim WarningBits = New BitArray(BitConverter.GetBytes(ModBusArray(22).AsUShort))
+        Dim ErrorBits = New BitArray(BitConverter.GetBytes(ModBusArray(RI_ErrorWord).AsUShort))
+        Dim WarningBits = New BitArray(BitConverter.GetBytes(ModBusArray(RI_WarningWord).AsUShort))
         Menu.GS_CheckBox_EEPROMErr.Checked = ErrorBits.Get(0)
         Menu.GS_CheckBox_Unit0CALErr.Checked = ErrorBits.Get(1)
         Menu.GS_CheckBox_Unit1CALErr.Checked = ErrorBits.Get(2)
@@ -445,16 +445,16 @@ Module Functions
             ' Level 2 and up adds parameters, plus calibration when unit 2 exists. Level 3 adds
             ' the factory settings pages. Level 4 adds the calibration pages for units 0 and 1
             ' where available.
-            If ModBusArray(7).AsUShort >= 2 Then
+            If ModBusArray(RI_CurAccessLevel).AsUShort >= 2 Then
                 If SensorUnitNrIsAvailable(2) Then Menu.MainTabControl.TabPages.Add(Menu.TabCalibration)
                 Menu.MainTabControl.TabPages.Add(Menu.TabParameters)
             End If
-            If ModBusArray(7).AsUShort >= 3 Then
+            If ModBusArray(RI_CurAccessLevel).AsUShort >= 3 Then
                 Menu.MainTabControl.TabPages.Add(Menu.TabFactorySettings)
                 Menu.FactorySettingsTabControl.TabPages.Add(Menu.TabFSSettings)
                 Menu.FactorySettingsTabControl.TabPages.Add(Menu.TabFSSave_Restore)
             End If
-            If ModBusArray(7).AsUShort >= 4 Then
+            If ModBusArray(RI_CurAccessLevel).AsUShort >= 4 Then
                 If SensorUnitNrIsAvailable(0) Then Menu.FactorySettingsTabControl.TabPages.Add(Menu.TabFSCalibrationUnit0)
                 If SensorUnitNrIsAvailable(1) Then Menu.FactorySettingsTabControl.TabPages.Add(Menu.TabFSCalibrationUnit1)
             End If
@@ -489,7 +489,7 @@ Module Functions
     Public Sub Load_DataGrid(ByRef Datagrid As DataGridView, NrOfPoints As Integer, RegisterPointer As Integer, ByRef SynchroField As Label, CalibrationUnit As RegisterValue,
                              ByRef MessageLabel As Label, ByRef SaveButton As Button, UpdateMirror As Boolean)
         Datagrid.Rows.Clear()
-        For i = 1 To 10
+        For i = 1 To MaxNumberOfCalibrationPoints
             If i <= NrOfPoints Then
                 Datagrid.Rows.Add(New String() {CStr(i), CStr(ModBusArray(RegisterPointer + 1 + 3 * (i - 1)).AsShort / CalibrationUnit.Factor), CStr(ModBusArray(RegisterPointer + 3 * (i - 1)).AsShort / SensorUnits(CurrentBasedonUnitNumber).Factor)})
                 ' The mirror table is 1-based and keeps the values as read, as strings; validation
@@ -524,7 +524,7 @@ Module Functions
         Datagrid.Refresh()
         Dim MaxSensor0Value As Single
         Dim Slope As Single
-        Dim FromValue As Single
+        Dim MaxToValue As Single
         Dim i As Integer
 
         Dim ReturnValue As Boolean = True
@@ -578,8 +578,8 @@ Module Functions
             ' after scaling as well. Rows (from 100, to 50) and (from 200, to 150) give slope 1,
             ' so at a maximum of 1000 the "to" value is 950.
             Slope = (Datagrid(1, i).Value - CDec(Datagrid(1, i - 1).Value)) / (Datagrid(2, i).Value - CDec(Datagrid(2, i - 1).Value))
-            FromValue = (MaxSensor0Value - CSng(CDec(Datagrid(2, i - 1).Value))) * Slope + CSng(CDec(Datagrid(1, i - 1).Value))
-            If FromValue * CalibrationUnit.Factor > 32767 Or FromValue * CalibrationUnit.Factor < -32766 Then   ' test if high extrapolation is too high 
+            MaxToValue = (MaxSensor0Value - CSng(CDec(Datagrid(2, i - 1).Value))) * Slope + CSng(CDec(Datagrid(1, i - 1).Value))
+            If MaxToValue * CalibrationUnit.Factor > 32767 Or MaxToValue * CalibrationUnit.Factor < -32766 Then   ' test if high extrapolation is too high 
                 Datagrid(2, i).Style.BackColor = Color.Red
                 Datagrid(1, i).Style.BackColor = Color.Red
                 MessageLabel.Text = TranslateMessage("message061")
@@ -631,7 +631,7 @@ Module Functions
         Menu.CAL_Button_SaveToFile.Enabled = False
         Dim MaxSensor0Value As Single
         Dim Slope As Single
-        Dim FromValue As Single
+        Dim MaxToValue As Single
         Dim i As Integer
 
         Dim TenPercSlope As Single
@@ -680,16 +680,16 @@ Module Functions
         i = Datagrid.RowCount - 1
         If (Datagrid(2, i).Value - CDec(Datagrid(2, i - 1).Value)) <> 0 Then
             Slope = (Datagrid(1, i).Value - CDec(Datagrid(1, i - 1).Value)) / (Datagrid(2, i).Value - CDec(Datagrid(2, i - 1).Value))
-            FromValue = (MaxSensor0Value - CSng(CDec(Datagrid(2, i - 1).Value))) * Slope + CSng(CDec(Datagrid(1, i - 1).Value))
+            MaxToValue = (MaxSensor0Value - CSng(CDec(Datagrid(2, i - 1).Value))) * Slope + CSng(CDec(Datagrid(1, i - 1).Value))
 
             ''expolate to max value in sensor for Unit 0
-            Dim FromExponent As Single
+            Dim FactorExponent As Single
             ' The factor is the largest power of ten that keeps the full-scale value within 32767:
             ' 500 gives exponent floor(1.82) = 1, factor 10, stored 5000; 50000 gives exponent −1,
             ' factor 0.1. The full-scale value must be positive for the logarithm.
-            FromExponent = CSng(-Math.Log10(FromValue / 32767))
-            FromExponent = CSng(Math.Floor(FromExponent))
-            CalibrationUnit.Factor = CSng(10 ^ FromExponent)
+            FactorExponent = CSng(-Math.Log10(MaxToValue / 32767))
+            FactorExponent = CSng(Math.Floor(FactorExponent))
+            CalibrationUnit.Factor = CSng(10 ^ FactorExponent)
 
 
         Else
@@ -699,9 +699,9 @@ Module Functions
 
         i = Datagrid.RowCount - 1
         ' A 10 % value of 10 with a full-scale value of 1200 gives 120, which is refused.
-        If FromValue / TenPercToValue > 100 Then
+        If MaxToValue / TenPercToValue > 100 Then
             Datagrid(1, i).Style.BackColor = Color.Red
-            MessageLabel.Text = TranslateMessage("message059", SensorUnits(0).Unit, MaxSensor0Value / 10, TenPercToValue, MaxSensor0Value, FromValue)
+            MessageLabel.Text = TranslateMessage("message059", SensorUnits(0).Unit, MaxSensor0Value / 10, TenPercToValue, MaxSensor0Value, MaxToValue)
             Return False
         ElseIf Datagrid(1, i).Value * CalibrationUnit.Factor > 32767 Or Datagrid(1, i).Value * CalibrationUnit.Factor < -32766 Then   'test big slope....
             Datagrid(1, i).Style.BackColor = Color.Red
@@ -711,7 +711,7 @@ Module Functions
             Datagrid(2, i).Style.BackColor = Color.Red
             MessageLabel.Text = TranslateMessage("message061")
             Return False
-        ElseIf FromValue * CalibrationUnit.Factor > 32767 Or FromValue * CalibrationUnit.Factor < -32766 Then   ' test if high extrapolation is too high 
+        ElseIf MaxToValue * CalibrationUnit.Factor > 32767 Or MaxToValue * CalibrationUnit.Factor < -32766 Then   ' test if high extrapolation is too high 
             Datagrid(2, i).Style.BackColor = Color.Red
             Datagrid(1, i).Style.BackColor = Color.Red
             Return False
@@ -983,13 +983,13 @@ Module Functions
         ' Must run after Set_Field_Tags, whose tags these overwrite. The version test compares
         ' text, so it follows version order only while each part has the same number of digits:
         ' "2.10.000" sorts before "2.2.000".
-        If "2.2.000".CompareTo(Sensorversion) >= 0 Then
+        If MinimumFirmwareVersionForFiltering.CompareTo(Sensorversion) >= 0 Then
             Menu.FS_SET_TextBox_FilterWindow.Tag = ACCESSROOT
             Menu.FS_SET_Label_FilterWindow.Tag = ACCESSROOT
         End If
         Menu.FS_CalUnit0_TextBox_LowNTUVal.Tag = REFLowNTUValue
         Menu.FS_CalUnit0_TextBox_HighNTUVal.Tag = REFNTUValue
-        If "2.2.000".CompareTo(Sensorversion) >= 0 Then
+        If MinimumFirmwareVersionForFiltering.CompareTo(Sensorversion) >= 0 Then
             Menu.PAR_CheckBox_NoiseFilter.Tag = ACCESSROOT
             Menu.PAR_Label_NoiseFilter.Tag = ACCESSROOT
         End If
@@ -1001,7 +1001,7 @@ Module Functions
 
         ' MessageBoxButtons.OK has the value 0, so only plain OK boxes get the information icon;
         ' every other button set shows the question icon.
-        If MessageBoxButtons = 0 Then
+        If MessageBoxButtons = MessageBoxButtons.OK Then
             MessageBoxIcon = MessageBoxIcon.Information
         Else
             MessageBoxIcon = MessageBoxIcon.Question
@@ -1150,14 +1150,14 @@ Module Functions
 
         Dim DeviceCount As Integer
         Dim DeviceDescription As String
-        Dim Com_PortSc As Integer
-        Dim FirmwareFilename, Entry As String
+        Dim ComPortNumber As Integer
+        Dim BlockNumber, Entry As String
         Dim OffsetBegin As Integer
         Dim FirmwareContents As String
         DeviceCount = 0
 
 
-        Dim ModBusOnAnswer As Boolean
+        Dim IsCRCok As Boolean
         Dim LCDAnswered As Boolean
         Dim FirmwareFilePath As String
         ' Buttons are disabled and access-dependent tabs hidden before anything is sent.
@@ -1236,9 +1236,9 @@ Module Functions
         'Watch aboveCheck if USB connection is present and active      
         DeviceDescription = vbNullChar
 
-        ' The &H80000000 flag is D2XX's FT_LIST_NUMBER_ONLY, so only the number of attached
-        ' devices comes back here.
-        FT_Status = FT_GetNumberOfDevices(DeviceCount, DeviceDescription, &H80000000)
+        ' FT_LIST_NUMBER_ONLY: only the number of attached devices comes back here.
+
+        FT_Status = FT_GetNumberOfDevices(DeviceCount, DeviceDescription, FT_LIST_NUMBER_ONLY)
 
         If FT_Status <> FT_OK Then
             Exit Sub
@@ -1319,7 +1319,7 @@ Module Functions
         End If
 
         'Get Com port number
-        FT_Status = FT_GetComPortNumber(FT_Handle, Com_PortSc)
+        FT_Status = FT_GetComPortNumber(FT_Handle, ComPortNumber)
         If FT_Status <> FT_OK Then
             DialogMessage(MessageBoxButtons.OK, "message015")
             FT_Close(FT_Handle)
@@ -1360,7 +1360,7 @@ Module Functions
         ''''''Set Up com port
 
 
-        Com_Port = My.Computer.Ports.OpenSerialPort("COM" & Com_PortSc.ToString)
+        Com_Port = My.Computer.Ports.OpenSerialPort("COM" & ComPortNumber.ToString)
         ' Must match the 57600 baud, 8N1, no-handshake settings made through D2XX. The 100 ms
         ' timeout applies only to the Modbus probes below.
         Com_Port.BaudRate = 57600
@@ -1377,10 +1377,10 @@ Module Functions
                 FoundLCD = False
                 i = 1
                 While i <= 5 And Not FoundLCD
-                    ' Up to five probes; a reply longer than four bytes with ModBusOnAnswer set
+                    ' Up to five probes; a reply longer than four bytes with IsCRCok set
                     ' counts as an answer. Without one after five tries the flash stops with
                     ' message074.
-                    If FT232_functions.PerformModbusRequest(ModBusSensorQuestion, ModBusOnAnswer).Length > 4 And ModBusOnAnswer Then
+                    If FT232_functions.PerformModbusRequest(ModBusSensorQuestion, IsCRCok).Length > 4 And IsCRCok Then
                         FoundLCD = True
                     End If
                     i += 1
@@ -1395,7 +1395,7 @@ Module Functions
             LCDAnswered = False
             i = 1
             While i <= 5 And Not LCDAnswered
-                If FT232_functions.PerformModbusRequest(ModBusLCDQuestion, ModBusOnAnswer).Length > 4 And ModBusOnAnswer Then
+                If FT232_functions.PerformModbusRequest(ModBusLCDQuestion, IsCRCok).Length > 4 And IsCRCok Then
                     LCDAnswered = True
                 End If
                 i += 1
@@ -1456,14 +1456,14 @@ Module Functions
             ' address 12A0.
             i = Entry.IndexOf("Block:@")
             If i >= 0 Then
-                FirmwareFilename = Entry.Substring(i + 7, 3)
+                BlockNumber = Entry.Substring(i + 7, 3)
                 ' Progress maps blocks 0 to FFF onto 0 to 100: block 800 hex gives 2048 / 40.96 =
                 ' 50.
-                Menu.ProgressBar1.Value() = Convert.ToInt32(FirmwareFilename, 16) / (4096 / 100)
+                Menu.ProgressBar1.Value() = Convert.ToInt32(BlockNumber, 16) / (4096 / 100)
                 ' ":10" plus the three digits matches an Intel HEX record with 16 data bytes whose
                 ' four-digit address begins with those digits. In that format ':' occurs only at
                 ' the start of a record, so the match cannot land inside data.
-                OffsetBegin = FirmwareContents.IndexOf(":10" & FirmwareFilename)
+                OffsetBegin = FirmwareContents.IndexOf(":10" & BlockNumber)
                 If OffsetBegin >= 0 Then
                     Sleep(1)
 
@@ -1706,7 +1706,7 @@ Module Functions
     ''' Any set bit in error register 21 shows a fault; warning register 22 is not looked at.
     ''' </summary>
     Public Function SetFaultIndicator()
-        If ModBusArray(21).AsUShort <> 0 Then
+        If ModBusArray(RI_ErrorWord).AsUShort <> 0 Then
             Menu.Root_FaultIndicator.BackColor = Color.Red
             Menu.Root_FaultIndicator.Text = TranslateMessage("message049")
 
@@ -1723,7 +1723,6 @@ Module Functions
     ''' reused.
     ''' </summary>
     Public Function OpenDataExportFile() As System.IO.StreamWriter
-        Dim NewFileNameBase As String
         Dim NewFileName As String
         Dim HighestIncrement As Integer = 0
         For Each fileName As String In Directory.GetFiles(Menu.DataExp_TextBox_Directory.Text, Menu.DataExp_TextBox_Filename.Text & "*.csv", SearchOption.TopDirectoryOnly)
@@ -1733,13 +1732,8 @@ Module Functions
             ' characters, and the next file is Run0008.csv. A name of that length whose four
             ' characters are not digits makes Convert.ToInt32 throw.
             If fileName.Length = Menu.DataExp_TextBox_Directory.Text.Length + Menu.DataExp_TextBox_Filename.Text.Length + 9 Then
-                Dim IncrementEnd As Integer
                 Dim IncrementPosition As Integer
-                Dim ValueString As String
-                IncrementEnd = 4
                 IncrementPosition = fileName.IndexOf(Menu.DataExp_TextBox_Filename.Text.ToUpper)
-                ValueString = fileName.Substring(IncrementPosition + Menu.DataExp_TextBox_Filename.Text.Length, 4)
-                Dim NewValue = Convert.ToInt32(ValueString)
 
                 If HighestIncrement < Convert.ToInt32(fileName.Substring(IncrementPosition + Menu.DataExp_TextBox_Filename.Text.Length, 4)) Then
                     HighestIncrement = Convert.ToInt32(fileName.Substring(IncrementPosition + Menu.DataExp_TextBox_Filename.Text.Length, 4))
@@ -1748,25 +1742,20 @@ Module Functions
             End If
 
         Next
-        NewFileNameBase = Menu.DataExp_TextBox_Directory.Text & "\" & Menu.DataExp_TextBox_Filename.Text
-
-        NewFileName = NewFileNameBase & (HighestIncrement + 1).ToString().PadLeft(4, "0") & ".csv"
-        Dim LogFileStream As System.IO.StreamWriter
+        NewFileName = Menu.DataExp_TextBox_Directory.Text & "\" & Menu.DataExp_TextBox_Filename.Text & (HighestIncrement + 1).ToString().PadLeft(4, "0") & ".csv"
         ' Opened for appending, so an existing file of that name is extended, not replaced.
-        LogFileStream = My.Computer.FileSystem.OpenTextFileWriter(NewFileName, True)
-
-        Return LogFileStream
+        Return My.Computer.FileSystem.OpenTextFileWriter(NewFileName, True)
     End Function
     ''' <summary>
     ''' Writes one CSV line, header or data, to LogFileWriter. The checkboxes decide the columns, so
     ''' changing them between header and rows shifts the columns.
     ''' </summary>
     Public Function WriteLogFile(HeaderNotData As Boolean)
-        Dim HorOffset As Integer
+        Dim OffsetStatusValue As Integer
         Dim Linebuffer As String = ""
         Dim FirstField As Boolean = True
 
-        HorOffset = ModBusArray(OffsetStatus.Pointer).AsShort
+        OffsetStatusValue = ModBusArray(OffsetStatus.Pointer).AsShort
 
         If HeaderNotData Then
             If Menu.DataExp_CheckBox_DateTime.Checked Then AddCSVField(Linebuffer, FirstField, TranslateMessage("message024"))
@@ -1808,7 +1797,7 @@ Module Functions
                     AddCSVField(Linebuffer, FirstField, ConstructFieldValue(SensorUnits(key.Value), ModBusArray(SensorUnits(key.Value).Pointer).AsShort))
                     ' The offset column is the OffsetStatus register times the unit's offset
                     ' register, formatted in that unit's scaling.
-                    AddCSVField(Linebuffer, FirstField, ConstructFieldValue(SensorUnits(key.Value), HorOffset * (ModBusArray(SensorUnitsOffsetPointer(key.Value)).AsShort)))
+                    AddCSVField(Linebuffer, FirstField, ConstructFieldValue(SensorUnits(key.Value), OffsetStatusValue * (ModBusArray(SensorUnitsOffsetPointer(key.Value)).AsShort)))
 
                 End If
             Next
@@ -1816,14 +1805,14 @@ Module Functions
             If Menu.DataExp_CheckBox_StandardDeviation.Checked Then AddCSVField(Linebuffer, FirstField, ConstructFieldValue(CurrentUnit, ModBusArray(SensorStdev.Pointer).AsShort))
             If Menu.DataExp_CheckBox_Temp.Checked Then AddCSVField(Linebuffer, FirstField, ConstructFieldValue(PT1000Temp, ModBusArray(PT1000Temp.Pointer).AsShort))
             If Menu.DataExp_CheckBox_Switch.Checked Then
-                If ModBusArray(4).AsUShort = 0 Then
+                If ModBusArray(RI_SwitchState).AsUShort = 0 Then
                     AddCSVField(Linebuffer, FirstField, TranslateMessage("message036"))
                 Else
                     AddCSVField(Linebuffer, FirstField, TranslateMessage("message037"))
                 End If
             End If
             If Menu.DataExp_CheckBox_ErrorBits.Checked Then
-                Dim ErrorBits = New BitArray(BitConverter.GetBytes(ModBusArray(21).AsUShort))
+                Dim ErrorBits = New BitArray(BitConverter.GetBytes(ModBusArray(RI_ErrorWord).AsUShort))
                 Dim Errorbtstring As String
 
                 ' Bits follow a "*", lowest bit first: a register value of 5 gives
@@ -1836,7 +1825,7 @@ Module Functions
                 AddCSVField(Linebuffer, FirstField, Errorbtstring)
             End If
             If Menu.DataExp_CheckBox_WarningBits.Checked Then
-                Dim WarningBits = New BitArray(BitConverter.GetBytes(ModBusArray(22).AsUShort))
+                Dim WarningBits = New BitArray(BitConverter.GetBytes(ModBusArray(RI_WarningWord).AsUShort))
                 Dim Warningbtstring As String
                 Warningbtstring = "*"
 
@@ -1960,7 +1949,7 @@ Module Functions
             End If
         Next
         ' Register 99 gets 1 only after all table writes are queued, so it is sent after them.
-        SaveRegistervalue(99, 1)
+        SaveRegistervalue(RI_Recalculate, 1)
         ' 40 registers from the count register cover the count and all thirty table registers.
         ModbusQueue.Enqueue(New Request With {.RequestType = RequestTypeEnum.Read, .StartAddress = TableRegisterIndex - 1, .Length_Value = 40})
         GetAllSensorValues()
@@ -1973,7 +1962,6 @@ Module Functions
     ''' </summary>
     Public Sub KeyDownHandler(sender As Object, e As KeyEventArgs)
         Dim FileName As String
-        Dim ResFile As String = Path.GetFullPath(My.Resources.ResourceManager.BaseName)
         FileName = ResourcesPath & TranslateMessage("message051")
         If e.KeyCode = Keys.F1 Then
             If My.Computer.FileSystem.FileExists(FileName) Then
@@ -2015,12 +2003,12 @@ Module Functions
     ''' border color.
     ''' </summary>
     Public Sub AddStripline(YPosition As Single, Color As Color, Tooltip As String)
-        Dim VK As New DataVisualization.Charting.StripLine
-        VK.BorderColor = Color
-        VK.IntervalOffset = YPosition
-        VK.Interval = 0
-        VK.ToolTip = Tooltip
-        Menu.Grafiek.ChartAreas(0).AxisY.StripLines.Add(VK)
+        Dim NewStripLine As New DataVisualization.Charting.StripLine
+        NewStripLine.BorderColor = Color
+        NewStripLine.IntervalOffset = YPosition
+        NewStripLine.Interval = 0
+        NewStripLine.ToolTip = Tooltip
+        Menu.Grafiek.ChartAreas(0).AxisY.StripLines.Add(NewStripLine)
     End Sub
 
 
@@ -2152,8 +2140,8 @@ Module Functions
         CurrentUnitNumber = ModBusArray(Constants.ActiveUnit.Pointer).AsUShort
         CurrentUnit = SensorUnits(Globals.CurrentUnitNumber)
         'Because different currentunits (only the CDU key has a datagrid) There is a specific checkfield for this unit, so:
-        CurrentUnit.MaxValue = ModBusArray(88).AsShort
-        CurrentUnit.MinValue = ModBusArray(89).AsShort
+        CurrentUnit.MaxValue = ModBusArray(MaxUnit0ActiveUnitValue).AsShort
+        CurrentUnit.MinValue = ModBusArray(MinUnit0ActiveUnitValue).AsShort
 
         UpdateSensorIDFields()
         SetFaultIndicator()
@@ -2202,7 +2190,6 @@ Module Functions
     Public Sub InitialiseKnownRequests(ForExtendedModbus As Boolean)
         Dim Startaddress As Integer
         Dim LengthPerBlock As Integer
-        Dim EndAddress As Integer
 
         KnownRequestList.Clear()
 
@@ -2211,14 +2198,13 @@ Module Functions
         ' Extended reads cover 16 unit records of ExtSensorMax registers each: base 1000 with 16
         ' registers per unit gives blocks at 1000, 1064, 1128 and 1192. With fewer than 64
         ' registers in all, no block is added.
-        Dim ExtBaseAdress = ModBusArray(510).AsUShort
-        Dim ExtSensorMax = ModBusArray(511).AsUShort
+        Dim ExtBaseAdress = ModBusArray(UnitModbusOffset).AsUShort
+        Dim ExtSensorMax = ModBusArray(UnitModbusLength).AsUShort
 
         If Not ForExtendedModbus Then
             ' Regular reads are 64-register blocks from 0 to 704, twelve blocks covering registers
             ' 0 to 767.
-            EndAddress = 768 - LengthPerBlock
-            For Startaddress = 0 To EndAddress Step LengthPerBlock
+            For Startaddress = 0 To 768 - LengthPerBlock Step LengthPerBlock
                 KnownRequestList.Add(New KnownRequest With {.RequestType = RequestTypeEnum.Read, .StartAddress = Startaddress, .Length_Value = LengthPerBlock, .Answered = False})
             Next
         Else
@@ -2243,8 +2229,8 @@ Module Functions
         SensorUnitsAvailable.Clear()
 
 
-        ExtBaseAdress = ModBusArray(510).AsUShort
-        SensorMax = ModBusArray(511).AsUShort
+        ExtBaseAdress = ModBusArray(UnitModbusOffset).AsUShort
+        SensorMax = ModBusArray(UnitModbusLength).AsUShort
 
 
         UnitsAvailableBits = New BitArray({SensorUnitsBits})
@@ -2339,11 +2325,11 @@ Module Functions
     ''' numbers because ConstructFieldValue writes no group separators.
     ''' </summary>
     Public Function CorrectDACValueforTemp(DacValue As Integer) As Integer
-        Dim ActRawtemp As Single
+        Dim ActTemp As Single
         Dim TempCorrectionFactor As Single
-        ActRawtemp = ConstructFieldValue(PT1000Temp, ModBusArray(PT1000Temp.Pointer).AsShort)
+        ActTemp = ConstructFieldValue(PT1000Temp, ModBusArray(PT1000Temp.Pointer).AsShort)
         TempCorrectionFactor = ConstructFieldValue(Constants.TempCorrectionFactor, ModBusArray(Constants.TempCorrectionFactor.Pointer).AsShort)
-        CorrectDACValueforTemp = CInt(DacValue * (100 + TempCorrectionFactor * (ActRawtemp - 25)) / 100)
+        CorrectDACValueforTemp = CInt(DacValue * (100 + TempCorrectionFactor * (ActTemp - 25)) / 100)
     End Function
     Public Function Calculate_NTU_ZeroValue() As Boolean
         'Correction formula (y = ax + b) B is the interception wirth the x-axis, 

@@ -26,7 +26,7 @@ Partial Public Class Menu
             ' Register words map one to one onto ModBusArray below address 512 or at and above the
             ' limit held in register 510. In between, each word packs access bits for two
             ' registers. The whole request is classified by its start address, not per word.
-            If RequestStartAddress < 512 Or RequestStartAddress >= ModBusArray(510).AsUShort Then
+            If RequestStartAddress < RI_ModbusAccess Or RequestStartAddress >= ModBusArray(UnitModbusOffset).AsUShort Then
                 ModBusArray(RequestStartAddress + i).AsUShort = Comm.RegisterArray(i)
             Else
                 ' Word at address 512+i covers registers 2i and 2i+1: the high byte describes the
@@ -34,12 +34,12 @@ Partial Public Class Menu
                 ' level, bits 4-6 the write level and bit 7 the writeable flag; bit 3 is ignored.
                 ' Example: word &H93A5 gives register 2i read 3, write 1, writeable; register 2i+1
                 ' read 5, write 2, writeable.
-                ModBusArray((RequestStartAddress - 512 + i) * 2).ReadAccess = (Comm.RegisterArray(i) \ 256) Mod 16 And 7
-                ModBusArray((RequestStartAddress - 512 + i) * 2).WriteAccess = ((Comm.RegisterArray(i) \ 256) \ 16) And 7
-                ModBusArray((RequestStartAddress - 512 + i) * 2 + 1).ReadAccess = ((Comm.RegisterArray(i) Mod 256) Mod 16) And 7
-                ModBusArray((RequestStartAddress - 512 + i) * 2 + 1).WriteAccess = ((Comm.RegisterArray(i) Mod 256) \ 16) And 7
-                ModBusArray((RequestStartAddress - 512 + i) * 2).Writeable = (((Comm.RegisterArray(i) \ 256) And 128) = 128)
-                ModBusArray((RequestStartAddress - 512 + i) * 2 + 1).Writeable = (((Comm.RegisterArray(i) Mod 256) And 128) = 128)
+                ModBusArray((RequestStartAddress - RI_ModbusAccess + i) * 2).ReadAccess = (Comm.RegisterArray(i) \ 256) Mod 16 And 7
+                ModBusArray((RequestStartAddress - RI_ModbusAccess + i) * 2).WriteAccess = ((Comm.RegisterArray(i) \ 256) \ 16) And 7
+                ModBusArray((RequestStartAddress - RI_ModbusAccess + i) * 2 + 1).ReadAccess = ((Comm.RegisterArray(i) Mod 256) Mod 16) And 7
+                ModBusArray((RequestStartAddress - RI_ModbusAccess + i) * 2 + 1).WriteAccess = ((Comm.RegisterArray(i) Mod 256) \ 16) And 7
+                ModBusArray((RequestStartAddress - RI_ModbusAccess + i) * 2).Writeable = (((Comm.RegisterArray(i) \ 256) And 128) = 128)
+                ModBusArray((RequestStartAddress - RI_ModbusAccess + i) * 2 + 1).Writeable = (((Comm.RegisterArray(i) Mod 256) And 128) = 128)
                 SetSpecialRegisterAccess()
             End If
         Next
@@ -60,13 +60,13 @@ Partial Public Class Menu
                     FS_CalUnit0_TextBox_CurRawValue.Text = Format(ModBusArray(Unit0ValueRaw.Pointer).AsShort / SensorUnits(0).Factor, "#0.000")
                     Select Case SensorType
                         Case 67, 68
-                            FS_CalUnit0_TextBox_CurOnValue.Text = Format(ModBusArray(33).AsShort, "#0")
-                            FS_CalUnit0_TextBox_CurOffValue.Text = Format(ModBusArray(34).AsShort, "#0")
+                            FS_CalUnit0_TextBox_CurOnValue.Text = Format(ModBusArray(RI_AmpOnRAW).AsShort, "#0")
+                            FS_CalUnit0_TextBox_CurOffValue.Text = Format(ModBusArray(RI_AmpOffRAW).AsShort, "#0")
                         Case 66
                             ' The register holds minus one thousand times a base-10 exponent, e.g.
                             ' 3000 gives 10^-3, shown as 1.0e-3.
-                            FS_CalUnit0_TextBox_CurOnValue.Text = Format(10 ^ (ModBusArray(18).AsUShort / -1000), "#0.0e0")
-                            FS_CalUnit0_TextBox_CurOffValue.Text = Format(10 ^ (ModBusArray(19).AsUShort / -1000), "#0.0e0")
+                            FS_CalUnit0_TextBox_CurOnValue.Text = Format(10 ^ (ModBusArray(RI_ILight).AsUShort / -1000), "#0.0e0")
+                            FS_CalUnit0_TextBox_CurOffValue.Text = Format(10 ^ (ModBusArray(RI_IDark).AsUShort / -1000), "#0.0e0")
                     End Select
 
                     ' -1 means unit 1 is not based on another unit, so the raw unit 0 value is
@@ -96,9 +96,9 @@ Partial Public Class Menu
                     Me.Text = My.Application.Info.AssemblyName & "    " & TranslateMessage("message043", ID_TextBox_SensorTypeNr_Current.Text, ID_TextBox_SensorSerieNr_Current.Text, ID_TextBox_SensorTagNr_Current.Text, Nothing, "", "")
 
                 Case 7
-                    GS_TextBox_AccessLevel.Text = System.Enum.GetName(GetType(AccessLevelValue), ModBusArray(7).AsUShort)
-                    If PreviousAccessLevel <> ModBusArray(7).AsUShort Then
-                        PreviousAccessLevel = ModBusArray(7).AsUShort
+                    GS_TextBox_AccessLevel.Text = System.Enum.GetName(GetType(AccessLevelValue), ModBusArray(RI_CurAccessLevel).AsUShort)
+                    If PreviousAccessLevel <> ModBusArray(RI_CurAccessLevel).AsUShort Then
+                        PreviousAccessLevel = ModBusArray(RI_CurAccessLevel).AsUShort
                         EnableTabPages(True)
                     End If
                 Case MODBUSAddressF.Pointer
@@ -126,8 +126,8 @@ Partial Public Class Menu
                 Case 140
                     ' Counts of 0, 1 and 2 all show as 2. A count above the control's Maximum
                     ' makes the Value assignment throw.
-                    If ModBusArray(140).AsUShort > 2 Then
-                        FS_CalUnit0_NumericUpDown_NrOfPoints.Value = ModBusArray(140).AsUShort
+                    If ModBusArray(RI_Unit0CALPointsUsed).AsUShort > 2 Then
+                        FS_CalUnit0_NumericUpDown_NrOfPoints.Value = ModBusArray(RI_Unit0CALPointsUsed).AsUShort
                     Else
                         FS_CalUnit0_NumericUpDown_NrOfPoints.Value = 2
                     End If
@@ -135,15 +135,15 @@ Partial Public Class Menu
                     ' 220/221).
                     Load_DataGrid(FS_CalUnit0_DataGridView, FS_CalUnit0_NumericUpDown_NrOfPoints.Value, 141, FS_CALUnit0_Label_Synchronised, SensorUnits(0), FS_CALUnit0_Label_ErrorMessage, FS_CalUnit0_Button_SaveValues, True)
                 Case 180
-                    If ModBusArray(180).AsUShort > 2 Then
-                        FS_CalUnit1_NumericUpDown_NrOfPoints.Value = ModBusArray(180).AsUShort
+                    If ModBusArray(RI_Unit1CALPointsUsed).AsUShort > 2 Then
+                        FS_CalUnit1_NumericUpDown_NrOfPoints.Value = ModBusArray(RI_Unit1CALPointsUsed).AsUShort
                     Else
                         FS_CalUnit1_NumericUpDown_NrOfPoints.Value = 2
                     End If
                     Load_DataGrid(FS_CalUnit1_DataGridView, FS_CalUnit1_NumericUpDown_NrOfPoints.Value, 181, FS_CALUnit1_Label_Synchronised, SensorUnits(1), FS_CALUnit1_Label_ErrorMessage, FS_CalUnit1_Button_SaveValues, True)
                 Case 220
-                    If ModBusArray(220).AsUShort > 2 Then
-                        CAL_NumericUpDown_NrOfPoints.Value = ModBusArray(220).AsUShort
+                    If ModBusArray(RI_CDUCALPointsUsed).AsUShort > 2 Then
+                        CAL_NumericUpDown_NrOfPoints.Value = ModBusArray(RI_CDUCALPointsUsed).AsUShort
                     Else
                         CAL_NumericUpDown_NrOfPoints.Value = 2
                     End If
@@ -359,7 +359,7 @@ Partial Public Class Menu
                 SaveRegistervalue(416, 1, False)
             Case My.Settings.ServicePassword
                 ' The local copy is set first so the CRC covers the new level.
-                ModBusArray(416).AsUShort = AccessLevelValue.Service
+                ModBusArray(RI_RequestAccessLevel).AsUShort = AccessLevelValue.Service
                 AddRegistersToCRC(CRC_Byte, 416, 2)
                 ' Swaps the two bytes, e.g. &H1234 becomes &H3412.
                 CRC_Byte = CRC_Byte \ 256 + 256 * (CRC_Byte Mod 256) ' Swap hi/low-byte
@@ -368,7 +368,7 @@ Partial Public Class Menu
             Case My.Settings.ResellerPassword
                 ' At this level the CRC also covers the four SensorID registers before 416-417.
                 AddRegistersToCRC(CRC_Byte, SensorID.Pointer, 4)
-                ModBusArray(416).AsUShort = AccessLevelValue.Reseller
+                ModBusArray(RI_RequestAccessLevel).AsUShort = AccessLevelValue.Reseller
                 AddRegistersToCRC(CRC_Byte, 416, 2)
                 CRC_Byte = CRC_Byte \ 256 + 256 * (CRC_Byte Mod 256) ' Swap hi/low-byte
                 SaveRegistervalue(419, CRC_Byte, False)

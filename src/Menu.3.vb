@@ -161,7 +161,7 @@ Partial Public Class Menu
     ''' </summary>
     Private Sub Button_FS_Cal_Zero_Click(sender As Object, e As EventArgs) Handles FS_CalUnit0_Button_Zero.Click
         '//Set the Zero button for the sensor/ or the NTU low setting
-        Dim delatADC As Integer = ModBusArray(33).AsUShort - CInt(ModBusArray(34).AsUShort)
+        Dim delatADC As Integer = ModBusArray(RI_AmpOnRAW).AsUShort - CInt(ModBusArray(RI_AmpOffRAW).AsUShort)
         If delatADC < 0 Then
             MsgBox("The measured ΔADC is negative: " & delatADC & " This is not valid. There may be too much environmental interference. The values have not been saved")
         Else
@@ -170,16 +170,16 @@ Partial Public Class Menu
             ' still waits and refreshes the tab.
             If SensorType = 67 Then
                 '//Test if we are close to saturation
-                If ModBusArray(33).AsUShort > 4000 Or ModBusArray(34).AsUShort > 4000 Then
+                If ModBusArray(RI_AmpOnRAW).AsUShort > NTUMaxCalibrationADCValue Or ModBusArray(RI_AmpOffRAW).AsUShort > NTUMaxCalibrationADCValue Then
                     DialogMessage(MessageBoxButtons.OK, "message079", Nothing, Nothing, Nothing, Nothing, "", "")
                 Else
                     ' The UShort cast cannot wrap here because ΔADC was checked to be non-negative
                     ' above.
-                    SaveRegistervalue(Constants.d_VRef0Pct.Pointer, CorrectDACValueforTemp(CType(ModBusArray(33).AsUShort - ModBusArray(34).AsUShort, UShort)), False)
+                    SaveRegistervalue(Constants.d_VRef0Pct.Pointer, CorrectDACValueforTemp(CType(ModBusArray(RI_AmpOnRAW).AsUShort - ModBusArray(RI_AmpOffRAW).AsUShort, UShort)), False)
                 End If
             ElseIf SensorType = 68 Then
                 If TryGetFieldValue(REFLowNTUValue, FS_CalUnit0_TextBox_LowNTUVal.Text, refLowValue) Then
-                    Dim refLowDadc As Integer = CorrectDACValueforTemp(CType(ModBusArray(33).AsUShort - ModBusArray(34).AsUShort, UShort))
+                    Dim refLowDadc As Integer = CorrectDACValueforTemp(CType(ModBusArray(RI_AmpOnRAW).AsUShort - ModBusArray(RI_AmpOffRAW).AsUShort, UShort))
                     ' The low reference must be strictly below the stored high reference; an equal
                     ' value is rejected.
                     If refLowValue >= ModBusArray(Constants.REFNTUValue.Pointer).AsShort Then
@@ -200,8 +200,8 @@ Partial Public Class Menu
                 End If
             ElseIf SensorType = 66 Then
                 ' Copies the live registers 18 and 19 into the two reference registers.
-                SaveRegistervalue(Constants.IRefDemi.Pointer, ModBusArray(18).AsUShort, False)
-                SaveRegistervalue(Constants.IRefDark.Pointer, ModBusArray(19).AsUShort, False)
+                SaveRegistervalue(Constants.IRefDemi.Pointer, ModBusArray(RI_ILight).AsUShort, False)
+                SaveRegistervalue(Constants.IRefDark.Pointer, ModBusArray(RI_IDark).AsUShort, False)
             End If
             ' Lets all queued writes finish before the tab is reloaded, so the refresh shows the
             ' stored values.
@@ -211,20 +211,20 @@ Partial Public Class Menu
     End Sub
 
     Private Sub FS_CalUnit0_Button_50Percent_Click(sender As Object, e As EventArgs) Handles FS_CalUnit0_Button_50Percent.Click
-        Dim delatADC As Integer = ModBusArray(33).AsUShort - CInt(ModBusArray(34).AsUShort)
+        Dim delatADC As Integer = ModBusArray(RI_AmpOnRAW).AsUShort - CInt(ModBusArray(RI_AmpOffRAW).AsUShort)
         If delatADC < 0 Then
             MsgBox("The measured ΔADC is negative: " & delatADC & " This is not valid. There may be too much environmental interference. The values have not been saved")
         Else
             If SensorType = 67 Then
                 ' The 50% point is stored relative to the 0% point. A corrected ΔADC of 2300 with
                 ' d_VRef0Pct at 800 saves 1500, so the zero point must be calibrated first.
-                SaveRegistervalue(Constants.d_VRef50Pct.Pointer, CorrectDACValueforTemp(CType(ModBusArray(33).AsUShort - ModBusArray(34).AsUShort, UShort)) - ModBusArray(Constants.d_VRef0Pct.Pointer).AsUShort, False)
+                SaveRegistervalue(Constants.d_VRef50Pct.Pointer, CorrectDACValueforTemp(CType(ModBusArray(RI_AmpOnRAW).AsUShort - ModBusArray(RI_AmpOffRAW).AsUShort, UShort)) - ModBusArray(Constants.d_VRef0Pct.Pointer).AsUShort, False)
             ElseIf SensorType = 68 Then
                 Dim refHighValue As Integer
-                Dim refHighDadc As Integer = CorrectDACValueforTemp(CType(ModBusArray(33).AsUShort - ModBusArray(34).AsUShort, UShort))
+                Dim refHighDadc As Integer = CorrectDACValueforTemp(CType(ModBusArray(RI_AmpOnRAW).AsUShort - ModBusArray(RI_AmpOffRAW).AsUShort, UShort))
                 If TryGetFieldValue(REFNTUValue, FS_CalUnit0_TextBox_HighNTUVal.Text, refHighValue) Then
                     'Test if we are close to saturation
-                    If ModBusArray(33).AsUShort > 4000 Or ModBusArray(34).AsUShort > 4000 Then
+                    If ModBusArray(RI_AmpOnRAW).AsUShort > NTUMaxCalibrationADCValue Or ModBusArray(RI_AmpOffRAW).AsUShort > NTUMaxCalibrationADCValue Then
                         DialogMessage(MessageBoxButtons.OK, "message079", Nothing, Nothing, Nothing, Nothing, "", "")
                     Else
                         ' The high reference must be strictly above the stored low reference; an
@@ -369,7 +369,7 @@ Partial Public Class Menu
                         Nrwrites += 1
                     End If
                 Next
-                SaveRegistervalue(99, 1, False)
+                SaveRegistervalue(RI_Recalculate, 1, False)
                 ' Reloads every register so ModBusArray and the tabs reflect what the sensor now
                 ' holds.
                 GetAllSensorValues()

@@ -166,8 +166,8 @@ Partial Public Class Menu
         ' Custom unit entries start at the register held in 510, spaced by the value in 511. The
         ' precision sits one register into the entry: with 600 in 510 and 10 in 511, unit 3 reads
         ' register 631.
-        Dim CustomUnitPointer As UShort = ModBusArray(510).AsUShort
-        Dim CustomUnitOffsetPointer As UShort = ModBusArray(511).AsUShort
+        Dim CustomUnitPointer As UShort = ModBusArray(UnitModbusOffset).AsUShort
+        Dim CustomUnitOffsetPointer As UShort = ModBusArray(UnitModbusLength).AsUShort
 
         If Not ParametersTabHoldEvents Then
             If Not PAR_CheckBox_ExtraDigit.Checked Then
@@ -234,7 +234,7 @@ Partial Public Class Menu
                 SensorUnits(2).Unit = Functions.RegToString(CDUUnitName.Pointer, 5).TrimEnd({}) & "*"
                 ' Register 220 holds the number of calibration points, and the table starts at
                 ' 221.
-                CAL_NumericUpDown_NrOfPoints.Value = ModBusArray(220).AsUShort
+                CAL_NumericUpDown_NrOfPoints.Value = ModBusArray(RI_CDUCALPointsUsed).AsUShort
                 CAL_TextBox_CDUUnit.Text = Functions.RegToString(CDUUnitName.Pointer, 5)
                 Load_DataGrid(CAL_DataGridView, CAL_NumericUpDown_NrOfPoints.Value, 221, CAL_Label_Synchronised, SensorUnits(2), CAL_Label_ErrorMessage, CAL_Button_SaveValues, False)
 

@@ -177,7 +177,7 @@ Partial Public Class Menu
 
         ' Register 4 holds the switch state: 0 gives the off text, and any other value gives the
         ' on text.
-        If ModBusArray(4).AsUShort = 0 Then
+        If ModBusArray(RI_SwitchState).AsUShort = 0 Then
             Measure_TextBox_Switch.Text = TranslateMessage("message036", Nothing, Nothing, Nothing, Nothing, "", "")
         Else
             Measure_TextBox_Switch.Text = TranslateMessage("message037", Nothing, Nothing, Nothing, Nothing, "", "")
@@ -345,7 +345,7 @@ Partial Public Class Menu
                     CommErrors = CommErrors + 1
                     ' Any good reply resets the count, so the connection is closed on the fourth
                     ' failure in a row.
-                    If CommErrors > 3 Then
+                    If CommErrors > MaxCommErrors Then
                         CloseDownConnection()
                         DialogMessage(MessageBoxButtons.OK, "message053", Nothing, Nothing, Nothing, Nothing, "", "") '("ERROR: CONNECTION LOST!")
                     End If
