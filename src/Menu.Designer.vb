@@ -325,6 +325,7 @@ Partial Class Menu
     Friend WithEvents Measure_TextBox_OffsetValue As TextBox
     Friend WithEvents Measure_Button_ZeroOffset As Button
     Friend WithEvents Measure_GroupBox_Offset As GroupBox
+    Private WithEvents Measure_CheckBox_OffsetOnOff As System.Windows.Forms.CheckBox
     Friend WithEvents Measure_Label_Offset As Label
     Friend WithEvents FS_SET_Button_SetLedVoltage As Button
     Friend WithEvents CAL_TextBox_CDUUnit As TextBox

@@ -5,7 +5,7 @@ Partial Class Menu
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart5()
+    Private Sub InitializeCalibrationUnitTabsAndForm()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Menu))
         Me.FS_CalUnit0_Label_Cur_Temp_Unit.Size = New System.Drawing.Size(17, 17)
         Me.FS_CalUnit0_Label_Cur_Temp_Unit.TabIndex = 103

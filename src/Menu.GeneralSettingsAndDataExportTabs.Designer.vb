@@ -5,7 +5,7 @@ Partial Class Menu
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponentPart2()
+    Private Sub InitializeGeneralSettingsAndDataExportTabs()
 
         '
         'Labels

@@ -869,10 +869,10 @@ Partial Class Menu
         Me.Measure_Label_TimeBase.Size = New System.Drawing.Size(67, 13)
         Me.Measure_Label_TimeBase.TabIndex = 8
         Me.Measure_Label_TimeBase.Text = "Timebase (s)"
-        Me.InitializeComponentPart2()
-        Me.InitializeComponentPart3()
-        Me.InitializeComponentPart4()
-        Me.InitializeComponentPart5()
+        Me.InitializeGeneralSettingsAndDataExportTabs()
+        Me.InitializeSensorIDCommCalibrationAndParametersTabs()
+        Me.InitializeFactorySettingsTab()
+        Me.InitializeCalibrationUnitTabsAndForm()
     End Sub
 
 End Class

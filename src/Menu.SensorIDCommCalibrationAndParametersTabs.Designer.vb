@@ -5,7 +5,7 @@ Partial Class Menu
     'Dit kan gewijzigd worden met de Windows Form Designer.  
     'Gebruik niet de code-editor om deze aan te passen.
     <System.Diagnostics.DebuggerStepThrough()>
-    Private Sub InitializeComponentPart3()
+    Private Sub InitializeSensorIDCommCalibrationAndParametersTabs()
         Me.TabSensorID.Text = "Sensor ID"
         Me.TabSensorID.UseVisualStyleBackColor = True
         '

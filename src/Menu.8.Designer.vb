@@ -1,4 +1,0 @@
-Partial Class Menu
-    Inherits System.Windows.Forms.Form
-
-End Class
