@@ -14,12 +14,12 @@ Partial Public Class Menu
     Public SecondTimer As New Stopwatch
 
 
-    Private WithEvents GridviewCellEditingEvent As New Windows.Forms.DataGridViewTextBoxEditingControl
+    Private WithEvents GridviewCellEditingControl As New Windows.Forms.DataGridViewTextBoxEditingControl
 
     Private Sub DataGridView_EditingControlShowing(ByVal sender As Object, ByVal e As Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles FS_CalUnit0_DataGridView.EditingControlShowing, FS_CalUnit1_DataGridView.EditingControlShowing, CAL_DataGridView.EditingControlShowing
         ' Keeps the editing control of whichever grid is being edited, so its events are handled
         ' for that grid.
-        GridviewCellEditingEvent = e.Control
+        GridviewCellEditingControl = e.Control
     End Sub
 
     Private Sub Menu_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -88,16 +88,13 @@ Partial Public Class Menu
     ''' The document passed in is changed in place and returned.
     ''' </summary>
     Public Function AddDataNode(ByVal xmldoc As MSXML2.DOMDocument60, ByVal Measurement As Single, ByVal Temperature As Single, ByVal SwitchState As Integer, ByVal datum As Date) As MSXML2.DOMDocument60
-        Dim elmDataRoot As MSXML2.IXMLDOMElement  ' Objects for the construction of the XML file
-        Dim elmData As MSXML2.IXMLDOMElement
-        Dim elmDataConcName As MSXML2.IXMLDOMElement
-        Dim elmDataConc As MSXML2.IXMLDOMElement
-        Dim elmDataState As MSXML2.IXMLDOMElement
+        Dim elmData As MSXML2.IXMLDOMElement  ' Objects for the construction of the XML file
+        Dim elmNew As MSXML2.IXMLDOMElement
         Dim datetext As String
         ' The children are added as stamp, Measurement, Temperature, SwitchState. loadGrafiek
         ' binds the chart by column position 0 to 3, so this order must not change.
-        elmDataConcName = xmldoc.createElement("data")
-        elmData = xmldoc.documentElement.appendChild(elmDataConcName)
+        elmNew = xmldoc.createElement("data")
+        elmData = xmldoc.documentElement.appendChild(elmNew)
         If IsDate(datum) Then
             datetext = datum
         Else : datum = Now
@@ -122,23 +119,23 @@ Partial Public Class Menu
             hourText = "0" & hourText
         End If
         datetext = hourText & ":" & minuteText & ":" & secondText
-        elmDataConcName = xmldoc.createElement("stamp")
-        elmDataConcName.text = datetext
-        elmData.appendChild(elmDataConcName)
+        elmNew = xmldoc.createElement("stamp")
+        elmNew.text = datetext
+        elmData.appendChild(elmNew)
 
-        elmDataConcName = xmldoc.createElement("Measurement") ' Code used to write information into XML format
+        elmNew = xmldoc.createElement("Measurement") ' Code used to write information into XML format
         ' Under a comma-decimal culture the number is written with a comma, and this turns it into
         ' a dot. Example: 12,5 becomes "12.5".
-        elmDataConcName.text = Replace(Measurement, ",", ".")
-        elmData.appendChild(elmDataConcName)
+        elmNew.text = Replace(Measurement, ",", ".")
+        elmData.appendChild(elmNew)
 
-        elmDataConcName = xmldoc.createElement("Temperature")
-        elmDataConcName.text = Replace(Temperature, ",", ".")
-        elmData.appendChild(elmDataConcName)
+        elmNew = xmldoc.createElement("Temperature")
+        elmNew.text = Replace(Temperature, ",", ".")
+        elmData.appendChild(elmNew)
 
-        elmDataConcName = xmldoc.createElement("SwitchState")
-        elmDataConcName.text = Replace(SwitchState, ",", ".")
-        elmData.appendChild(elmDataConcName)
+        elmNew = xmldoc.createElement("SwitchState")
+        elmNew.text = Replace(SwitchState, ",", ".")
+        elmData.appendChild(elmNew)
 
         Return xmldoc
     End Function
@@ -183,7 +180,7 @@ Partial Public Class Menu
             Measure_TextBox_Switch.Text = TranslateMessage("message037", Nothing, Nothing, Nothing, Nothing, "", "")
         End If
 
-        loadGrafiek((AddDataNode(XMLData, CurrentUnit.ConstructFieldValue(ModBusArray(CurrentUnit.Pointer).AsShort), Constants.PT1000Temp.ConstructFieldValue(ModBusArray(Constants.PT1000Temp.Pointer).AsShort), ModBusArray(4).AsUShort, Now)))
+        loadGrafiek((AddDataNode(XMLData, CurrentUnit.ConstructFieldValue(ModBusArray(CurrentUnit.Pointer).AsShort), Constants.PT1000Temp.ConstructFieldValue(ModBusArray(Constants.PT1000Temp.Pointer).AsShort), ModBusArray(RI_SwitchState).AsUShort, Now)))
         ' A log line is written only while the file opened at start is still open.
         If LogFileIsOpen = True Then
             WriteLogFile(False)
@@ -193,9 +190,8 @@ Partial Public Class Menu
     End Function
 
     Public Function loadGrafiek(xmldoc As MSXML2.DOMDocument60)
-        Dim dsPlaintiff As New DataSet()
-        Dim datacontents As String = xmldoc.xml
-        Dim datacontentsreader As New System.IO.StringReader(datacontents)
+        Dim dsChartData As New DataSet()
+        Dim datacontentsreader As New System.IO.StringReader(xmldoc.xml)
 
         Measure_TextBox_OffsetValue.Text = CurrentUnit.ConstructFieldValue(ModBusArray(SensorUnitsOffsetPointer(CurrentUnitNumber)).AsShort) & " " & CurrentUnit.Unit
         Measure_TextBox_Value.Text = CurrentUnit.ConstructFieldValue(ModBusArray(CurrentUnit.Pointer).AsShort) & " " & CurrentUnit.Unit
@@ -203,14 +199,14 @@ Partial Public Class Menu
 
         ' The whole document is read back into a new DataSet on each call, so the chart always
         ' shows the full window.
-        dsPlaintiff.ReadXml(datacontentsreader)
-        Grafiek.DataSource = dsPlaintiff
-        Grafiek.Series.Item("Measurement").XValueMember = dsPlaintiff.Tables(0).Columns(0).ColumnName().ToString()
-        Grafiek.Series.Item("Measurement").YValueMembers = dsPlaintiff.Tables(0).Columns(1).ColumnName().ToString()
-        Grafiek.Series.Item("Temperature").XValueMember = dsPlaintiff.Tables(0).Columns(0).ColumnName().ToString()
-        Grafiek.Series.Item("Temperature").YValueMembers = dsPlaintiff.Tables(0).Columns(2).ColumnName().ToString()
-        Grafiek.Series.Item("Switch").XValueMember = dsPlaintiff.Tables(0).Columns(0).ColumnName().ToString()
-        Grafiek.Series.Item("Switch").YValueMembers = dsPlaintiff.Tables(0).Columns(3).ColumnName().ToString()
+        dsChartData.ReadXml(datacontentsreader)
+        Grafiek.DataSource = dsChartData
+        Grafiek.Series.Item("Measurement").XValueMember = dsChartData.Tables(0).Columns(0).ColumnName
+        Grafiek.Series.Item("Measurement").YValueMembers = dsChartData.Tables(0).Columns(1).ColumnName
+        Grafiek.Series.Item("Temperature").XValueMember = dsChartData.Tables(0).Columns(0).ColumnName
+        Grafiek.Series.Item("Temperature").YValueMembers = dsChartData.Tables(0).Columns(2).ColumnName
+        Grafiek.Series.Item("Switch").XValueMember = dsChartData.Tables(0).Columns(0).ColumnName
+        Grafiek.Series.Item("Switch").YValueMembers = dsChartData.Tables(0).Columns(3).ColumnName
 
         Grafiek.Series.Item("Measurement").Color = Color.Red
         Grafiek.Series.Item("Temperature").Color = Color.Green
@@ -341,7 +337,7 @@ Partial Public Class Menu
                     'SHOW RESULT: Data of Comm.Data
                     Call Handle_Read_Response()
                 Else
-                    Com_ErrorMessage.Text = "Error: " & CType(Comm.RequestResult, MODBusManager.RequestResultValue).ToString & ", Last Message: " & Comm.Message
+                    Com_ErrorMessage.Text = "Error: " & Comm.RequestResult.ToString & ", Last Message: " & Comm.Message
                     CommErrors = CommErrors + 1
                     ' Any good reply resets the count, so the connection is closed on the fourth
                     ' failure in a row.
@@ -377,20 +373,19 @@ Partial Public Class Menu
                     RequestStartAddress = SensorUnits(0).Pointer
                     RequestNrOfAddresses = 22
                     Comm.RequestData(RequestStartAddress, RequestNrOfAddresses)
-                    If SensorType = 67 Or SensorType = 68 Then ' GS-L or GS-S
-                        ModbusQueue.Enqueue(New Draviro.Request With {.RequestType = Enums.RequestTypeEnum.Read, .StartAddress = 33, .Length_Value = 2})
+                    If SensorType = PossibleBootloaderTypes.Reflection Or SensorType = PossibleBootloaderTypes.NTU Then ' GS-L or GS-S
+                        ModbusQueue.Enqueue(New Draviro.Request With {.RequestType = Enums.RequestTypeEnum.Read, .StartAddress = RI_AmpOnRAW, .Length_Value = 2})
                     End If
                 Else
                     If ModbusQueue.Count > 0 Then
                         ' Type 0 is taken as a read. Every other type is sent as a single-register
                         ' write of Length_Value.
-                        If CInt(ModbusQueue.Peek.RequestType) = 0 Then 'Read
+                        If ModbusQueue.Peek.RequestType = RequestTypeEnum.Read Then 'Read
                             RequestStartAddress = ModbusQueue.Peek.StartAddress
                             RequestNrOfAddresses = ModbusQueue.Peek.Length_Value
                             Comm.RequestData(RequestStartAddress, RequestNrOfAddresses)
                         Else 'Write
                             RequestStartAddress = ModbusQueue.Peek.StartAddress
-                            Dim mValue = ModbusQueue.Peek.Length_Value
                             ' Negative values go through AsShort and others through AsUShort. The
                             ' register is always sent through AsUShort.
                             If ModbusQueue.Peek.Length_Value < 0 Then
@@ -409,7 +404,7 @@ Partial Public Class Menu
                         ' Addresses 21, 7 and SensorID.Pointer are the reads queued by the
                         ' two-second poll. They leave the cursor as it is. Only other requests
                         ' show the wait cursor, which is reset once the queue is empty.
-                        If RequestStartAddress <> 21 And RequestStartAddress <> 7 And RequestStartAddress <> SensorID.Pointer Then
+                        If RequestStartAddress <> RI_ErrorWord And RequestStartAddress <> RI_CurAccessLevel And RequestStartAddress <> SensorID.Pointer Then
                             Me.Cursor = Cursors.WaitCursor
                         End If
                     Else
@@ -431,9 +426,9 @@ Partial Public Class Menu
                 ' s.
                 If GraphTimer.IsRunning = False Or Measure_UpDown_TimeBase.Value >= 5 Then
 
-                    ModbusQueue.Enqueue(New Draviro.Request With {.RequestType = Enums.RequestTypeEnum.Read, .StartAddress = 21, .Length_Value = 1})
-                    ModbusQueue.Enqueue(New Draviro.Request With {.RequestType = Enums.RequestTypeEnum.Read, .StartAddress = 7, .Length_Value = 1})
-                    ModbusQueue.Enqueue(New Draviro.Request With {.RequestType = Enums.RequestTypeEnum.Read, .StartAddress = SensorID.Pointer, .Length_Value = 5})
+                    ModbusQueue.Enqueue(New Draviro.Request With {.RequestType = Enums.RequestTypeEnum.Read, .StartAddress = RI_ErrorWord, .Length_Value = 1})
+                    ModbusQueue.Enqueue(New Draviro.Request With {.RequestType = Enums.RequestTypeEnum.Read, .StartAddress = RI_CurAccessLevel, .Length_Value = 1})
+                    ModbusQueue.Enqueue(New Draviro.Request With {.RequestType = Enums.RequestTypeEnum.Read, .StartAddress = SensorID.Pointer, .Length_Value = RI_SensorIDLength})
                     ModbusQueue.Enqueue(New Draviro.Request With {.RequestType = Enums.RequestTypeEnum.Read, .StartAddress = OffsetStatus.Pointer, .Length_Value = 1})
                     ModbusQueue.Enqueue(New Draviro.Request With {.RequestType = Enums.RequestTypeEnum.Read, .StartAddress = SensorUnitsOffsetPointer(CurrentUnitNumber), .Length_Value = 1})
                     SecondTimer.Restart()

@@ -105,8 +105,6 @@ Module Tabcontrol
 
         If selectedTabIndex >= 0 Then
             SetTabControlsVisibility(Menu.FactorySettingsTabControl.GetControl(selectedTabIndex))
-            Dim SensorSettingsIndex As Integer = Menu.FactorySettingsTabControl.TabPages.IndexOf(Menu.TabFSSettings)
-            Dim UnitZeroIndex As Integer = Menu.FactorySettingsTabControl.TabPages.IndexOf(Menu.TabFSCalibrationUnit0)
 
         End If
 
@@ -222,7 +220,6 @@ Module Tabcontrol
             ' add a button column to put the value back in the textbox
 
             Dim SetValueImage As New DataGridViewImageColumn
-            Dim dgvLearnColumn As New DataGridViewImageColumn
             SetValueImage.Image = My.Resources.LeftGreenArrow
 
             ' The column is added only while the grid has fewer than 4 columns, so entering the
@@ -248,7 +245,7 @@ Module Tabcontrol
 
         ModbusQueue.Enqueue(New Request With {
             .RequestType = RequestTypeEnum.Read,
-            .StartAddress = 140,
+            .StartAddress = RI_Unit0CALPointsUsed,
              .Length_Value = 30
          })
 
@@ -284,7 +281,6 @@ Module Tabcontrol
             ' add a button column to put the value back in the textbox
 
             Dim SetValueImage As New DataGridViewImageColumn
-            Dim dgvLearnColumn As New DataGridViewImageColumn
             SetValueImage.Image = My.Resources.LeftGreenArrow
 
             ' The same guard applies as on the other calibration grids: one GetVal column at most.
@@ -311,7 +307,7 @@ Module Tabcontrol
 
         ModbusQueue.Enqueue(New Request With {
             .RequestType = RequestTypeEnum.Read,
-            .StartAddress = 180,
+            .StartAddress = RI_Unit1CALPointsUsed,
             .Length_Value = 30
             })
 
@@ -335,7 +331,6 @@ Module Tabcontrol
             ' add a button column to put the value back in the textbox
 
             Dim SetValueImage As New DataGridViewImageColumn
-            Dim dgvLearnColumn As New DataGridViewImageColumn
             SetValueImage.Image = My.Resources.LeftGreenArrow
 
             ' The same guard applies as on the other calibration grids: one GetVal column at most.
@@ -370,7 +365,7 @@ Module Tabcontrol
 
         ModbusQueue.Enqueue(New Request With {
             .RequestType = RequestTypeEnum.Read,
-            .StartAddress = 220,
+            .StartAddress = RI_CDUCALPointsUsed,
             .Length_Value = 30
             })
 
@@ -462,13 +457,13 @@ Module Tabcontrol
 
         ModbusQueue.Enqueue(New Request With {
                                     .RequestType = RequestTypeEnum.Read,
-                                    .StartAddress = 33,
+                                    .StartAddress = RI_AmpOnRAW,
                                     .Length_Value = 12
                       })
 
         ModbusQueue.Enqueue(New Request With {
                                     .RequestType = RequestTypeEnum.Read,
-                                    .StartAddress = 7,
+                                    .StartAddress = RI_CurAccessLevel,
                                     .Length_Value = 1
                   })
 
@@ -518,7 +513,7 @@ Module Tabcontrol
 
         ModbusQueue.Enqueue(New Request With {
                                    .RequestType = RequestTypeEnum.Read,
-                                   .StartAddress = 33,
+                                   .StartAddress = RI_AmpOnRAW,
                                    .Length_Value = 12
                      })
 
@@ -545,9 +540,8 @@ Module Tabcontrol
 
     Public Sub LoadLanguageSelectionItems()
 
-        Dim lStotreItems As New List(Of ObjectTextPair)
+        Dim languageItems As New List(Of ObjectTextPair)
 
-        Dim root As XmlElement = XMLTranslate.DocumentElement()
         ' The path is relative to the document element, so only its direct language child is
         ' searched.
         Dim languages As XmlNodeList = XMLTranslate.DocumentElement.SelectNodes("language/*")
@@ -555,17 +549,17 @@ Module Tabcontrol
         ' Each child element of the language node gives one item: the element name becomes the
         ' value and its inner text becomes the display text.
         For Each language In languages
-            lStotreItems.Add(New ObjectTextPair With {
+            languageItems.Add(New ObjectTextPair With {
                                 .Value = language.name,
                                 .Text = language.InnerText
                                 })
 
         Next
 
-        Menu.GS_Combo_Language.DataSource = lStotreItems
+        Menu.GS_Combo_Language.DataSource = languageItems
 
         With Menu.GS_Combo_Language
-            .DataSource = lStotreItems
+            .DataSource = languageItems
             .DisplayMember = "Text"
             .ValueMember = "Value"
         End With

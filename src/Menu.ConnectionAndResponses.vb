@@ -59,10 +59,10 @@ Partial Public Class Menu
                     ' Only update CurrentValue in TabFSCalibrationUnit0 here, so not in each loop in Timer1_Elapsed
                     FS_CalUnit0_TextBox_CurRawValue.Text = Format(ModBusArray(Unit0ValueRaw.Pointer).AsShort / SensorUnits(0).Factor, "#0.000")
                     Select Case SensorType
-                        Case 67, 68
+                        Case PossibleBootloaderTypes.Reflection, PossibleBootloaderTypes.NTU
                             FS_CalUnit0_TextBox_CurOnValue.Text = Format(ModBusArray(RI_AmpOnRAW).AsShort, "#0")
                             FS_CalUnit0_TextBox_CurOffValue.Text = Format(ModBusArray(RI_AmpOffRAW).AsShort, "#0")
-                        Case 66
+                        Case PossibleBootloaderTypes.Transmission
                             ' The register holds minus one thousand times a base-10 exponent, e.g.
                             ' 3000 gives 10^-3, shown as 1.0e-3.
                             FS_CalUnit0_TextBox_CurOnValue.Text = Format(10 ^ (ModBusArray(RI_ILight).AsUShort / -1000), "#0.0e0")
@@ -83,7 +83,7 @@ Partial Public Class Menu
                     SetFaultIndicator()
 
 
-                Case 21
+                Case RI_ErrorWord
                     SetFaultIndicator()
 
                 Case SensorID.Pointer
@@ -95,7 +95,7 @@ Partial Public Class Menu
                     Me.Refresh()
                     Me.Text = My.Application.Info.AssemblyName & "    " & TranslateMessage("message043", ID_TextBox_SensorTypeNr_Current.Text, ID_TextBox_SensorSerieNr_Current.Text, ID_TextBox_SensorTagNr_Current.Text, Nothing, "", "")
 
-                Case 7
+                Case RI_CurAccessLevel
                     GS_TextBox_AccessLevel.Text = System.Enum.GetName(GetType(AccessLevelValue), ModBusArray(RI_CurAccessLevel).AsUShort)
                     If PreviousAccessLevel <> ModBusArray(RI_CurAccessLevel).AsUShort Then
                         PreviousAccessLevel = ModBusArray(RI_CurAccessLevel).AsUShort
@@ -118,12 +118,12 @@ Partial Public Class Menu
 
                     ' The unit name takes 5 registers; trailing spaces are trimmed and "*" is
                     ' appended.
-                    SensorUnits(2).unit = RegToString(CDUUnitName.Pointer, 5).TrimEnd & "*"
-                Case 33
+                    SensorUnits(2).unit = RegToString(CDUUnitName.Pointer, RI_CDUUnitName_Length).TrimEnd & "*"
+                Case RI_AmpOnRAW
                     UpdateGeneralSettingsFields()
                     TabGeneralSettings.Update()
                     SetFaultIndicator()
-                Case 140
+                Case RI_Unit0CALPointsUsed
                     ' Counts of 0, 1 and 2 all show as 2. A count above the control's Maximum
                     ' makes the Value assignment throw.
                     If ModBusArray(RI_Unit0CALPointsUsed).AsUShort > 2 Then
@@ -133,24 +133,24 @@ Partial Public Class Menu
                     End If
                     ' The table starts at the register after the count (140/141, 180/181,
                     ' 220/221).
-                    Load_DataGrid(FS_CalUnit0_DataGridView, FS_CalUnit0_NumericUpDown_NrOfPoints.Value, 141, FS_CALUnit0_Label_Synchronised, SensorUnits(0), FS_CALUnit0_Label_ErrorMessage, FS_CalUnit0_Button_SaveValues, True)
-                Case 180
+                    Load_DataGrid(FS_CalUnit0_DataGridView, FS_CalUnit0_NumericUpDown_NrOfPoints.Value, RI_Unit0CALFrom1, FS_CALUnit0_Label_Synchronised, SensorUnits(0), FS_CALUnit0_Label_ErrorMessage, FS_CalUnit0_Button_SaveValues, True)
+                Case RI_Unit1CALPointsUsed
                     If ModBusArray(RI_Unit1CALPointsUsed).AsUShort > 2 Then
                         FS_CalUnit1_NumericUpDown_NrOfPoints.Value = ModBusArray(RI_Unit1CALPointsUsed).AsUShort
                     Else
                         FS_CalUnit1_NumericUpDown_NrOfPoints.Value = 2
                     End If
-                    Load_DataGrid(FS_CalUnit1_DataGridView, FS_CalUnit1_NumericUpDown_NrOfPoints.Value, 181, FS_CALUnit1_Label_Synchronised, SensorUnits(1), FS_CALUnit1_Label_ErrorMessage, FS_CalUnit1_Button_SaveValues, True)
-                Case 220
+                    Load_DataGrid(FS_CalUnit1_DataGridView, FS_CalUnit1_NumericUpDown_NrOfPoints.Value, RI_Unit1CALFrom1, FS_CALUnit1_Label_Synchronised, SensorUnits(1), FS_CALUnit1_Label_ErrorMessage, FS_CalUnit1_Button_SaveValues, True)
+                Case RI_CDUCALPointsUsed
                     If ModBusArray(RI_CDUCALPointsUsed).AsUShort > 2 Then
                         CAL_NumericUpDown_NrOfPoints.Value = ModBusArray(RI_CDUCALPointsUsed).AsUShort
                     Else
                         CAL_NumericUpDown_NrOfPoints.Value = 2
                     End If
                     ' Load Calibration Pointer abbreviations into Calibration tabpage
-                    CAL_TextBox_CDUUnit.Text = RegToString(CDUUnitName.Pointer, 5)
+                    CAL_TextBox_CDUUnit.Text = RegToString(CDUUnitName.Pointer, RI_CDUUnitName_Length)
                     CAL_TextBox_CDUUnitFactor.Text = ConstructFieldValue(CDUUnitFactor, ModBusArray(CDUUnitFactor.Pointer).AsShort)
-                    Load_DataGrid(CAL_DataGridView, CAL_NumericUpDown_NrOfPoints.Value, 221, CAL_Label_Synchronised, SensorUnits(2), CAL_Label_ErrorMessage, CAL_Button_SaveValues, True)
+                    Load_DataGrid(CAL_DataGridView, CAL_NumericUpDown_NrOfPoints.Value, RI_CDUCALFrom1, CAL_Label_Synchronised, SensorUnits(2), CAL_Label_ErrorMessage, CAL_Button_SaveValues, True)
 
                 Case OffsetStatus.Pointer
                     ' While the offset status is non-zero, all calibration tabs are disabled.
@@ -186,17 +186,17 @@ Partial Public Class Menu
     Private Sub Handle_Write_Response()
         Select Case RequestStartAddress
 
-            Case 140
+            Case RI_Unit0CALPointsUsed
                 ' Editing of the point count is allowed again once the device acknowledges the
                 ' write to 140.
                 FS_CalUnit0_NumericUpDown_NrOfPoints.ReadOnly = False
 
-            Case 416
+            Case RI_RequestAccessLevel
                 ' After the access-level register 416 is written, the new level (7), the ID block
                 ' and 416-419 are queued for reading in this order, followed by all other values.
-                ModbusQueue.Enqueue(New Request With {.RequestType = RequestTypeEnum.Read, .StartAddress = 7, .Length_Value = 1})
+                ModbusQueue.Enqueue(New Request With {.RequestType = RequestTypeEnum.Read, .StartAddress = RI_CurAccessLevel, .Length_Value = 1})
                 ModbusQueue.Enqueue(New Request With {.RequestType = RequestTypeEnum.Read, .StartAddress = TechniveauID.Pointer, .Length_Value = 100})
-                ModbusQueue.Enqueue(New Request With {.RequestType = RequestTypeEnum.Read, .StartAddress = 416, .Length_Value = 4})
+                ModbusQueue.Enqueue(New Request With {.RequestType = RequestTypeEnum.Read, .StartAddress = RI_RequestAccessLevel, .Length_Value = RI_RequestAccess_Length})
                 ' Started after this timer tick: Mono's timer does not tick again while a tick runs,
                 ' and the full read waits for the timer to empty the queue.
                 BeginInvoke(New MethodInvoker(AddressOf GetAllSensorValues))
@@ -243,7 +243,7 @@ Partial Public Class Menu
             ' the one given when the specifc instance of the sensorclass was defined
             '  ---> ActiveSensorDevice.DesiredFirmwareVersion 
 
-            Sensorversion = RegToString(FirmwareID.Pointer, 5)
+            Sensorversion = RegToString(FirmwareID.Pointer, RI_FirmwareIDLength)
             ' The first two dot-separated parts must match exactly. Later parts only raise the
             ' message when the desired part is greater, compared as numbers, so "10" counts as
             ' greater than "9". A sensor version with fewer parts than the desired one raises it too.
@@ -334,12 +334,12 @@ Partial Public Class Menu
     Private Sub Button_SaveSensorId_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ID_Button_SaveSensorId.Click
         ' 5 and 15 are register counts, matching the lengths used when these strings are read. The
         ' tab is re-entered afterwards so the stored values are read back.
-        SaveStringRegister(TechniveauID.Pointer, ID_TextBox_Techniveau_Current.Text, 5)
-        SaveStringRegister(ManufacturerID.Pointer, ID_TextBox_Manufacturer_Current.Text, 5)
-        SaveStringRegister(ResellerID.Pointer, ID_TextBox_Reseller_Current.Text, 5)
-        SaveStringRegister(SensorSerieNr.Pointer, ID_TextBox_SensorSerieNr_Current.Text, 15)
-        SaveStringRegister(SensorTagNr.Pointer, ID_TextBox_SensorTagNr_Current.Text, 15)
-        SaveStringRegister(SensorTypeNr.Pointer, ID_TextBox_SensorTypeNr_Current.Text, 15)
+        SaveStringRegister(TechniveauID.Pointer, ID_TextBox_Techniveau_Current.Text, RI_TechniveauIDLength)
+        SaveStringRegister(ManufacturerID.Pointer, ID_TextBox_Manufacturer_Current.Text, RI_ManufacturerIDLength)
+        SaveStringRegister(ResellerID.Pointer, ID_TextBox_Reseller_Current.Text, RI_ResellerIDLength)
+        SaveStringRegister(SensorSerieNr.Pointer, ID_TextBox_SensorSerieNr_Current.Text, RI_SensorSerieNrLength)
+        SaveStringRegister(SensorTagNr.Pointer, ID_TextBox_SensorTagNr_Current.Text, RI_SensorTagNrLength)
+        SaveStringRegister(SensorTypeNr.Pointer, ID_TextBox_SensorTypeNr_Current.Text, RI_SensorTypeNrLength)
 
         EnterTabSensorID()
     End Sub
@@ -359,7 +359,7 @@ Partial Public Class Menu
                 SaveRegistervalue(416, 1, False)
             Case My.Settings.ServicePassword
                 ' The local copy is set first so the CRC covers the new level.
-                ModBusArray(RI_RequestAccessLevel).AsUShort = AccessLevelValue.Service
+                ModBusArray(416).AsUShort = AccessLevelValue.Service
                 AddRegistersToCRC(CRC_Byte, 416, 2)
                 ' Swaps the two bytes, e.g. &H1234 becomes &H3412.
                 CRC_Byte = CRC_Byte \ 256 + 256 * (CRC_Byte Mod 256) ' Swap hi/low-byte
@@ -368,7 +368,7 @@ Partial Public Class Menu
             Case My.Settings.ResellerPassword
                 ' At this level the CRC also covers the four SensorID registers before 416-417.
                 AddRegistersToCRC(CRC_Byte, SensorID.Pointer, 4)
-                ModBusArray(RI_RequestAccessLevel).AsUShort = AccessLevelValue.Reseller
+                ModBusArray(416).AsUShort = AccessLevelValue.Reseller
                 AddRegistersToCRC(CRC_Byte, 416, 2)
                 CRC_Byte = CRC_Byte \ 256 + 256 * (CRC_Byte Mod 256) ' Swap hi/low-byte
                 SaveRegistervalue(419, CRC_Byte, False)
@@ -388,19 +388,19 @@ Partial Public Class Menu
         ' Reloads only while this tab is shown. Setting Value from the read handler also lands
         ' here if the value actually changes.
         If FactorySettingsTabControl.SelectedIndex = FactorySettingsTabControl.TabPages.IndexOf(TabFSCalibrationUnit0) Then
-            Load_DataGrid(FS_CalUnit0_DataGridView, FS_CalUnit0_NumericUpDown_NrOfPoints.Value, 141, FS_CALUnit0_Label_Synchronised, SensorUnits(0), FS_CALUnit0_Label_ErrorMessage, FS_CalUnit0_Button_SaveValues, False)
+            Load_DataGrid(FS_CalUnit0_DataGridView, FS_CalUnit0_NumericUpDown_NrOfPoints.Value, RI_Unit0CALFrom1, FS_CALUnit0_Label_Synchronised, SensorUnits(0), FS_CALUnit0_Label_ErrorMessage, FS_CalUnit0_Button_SaveValues, False)
         End If
     End Sub
 
     Private Sub FS_CalUnit1_NumericUpDown_NrOfPoints_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FS_CalUnit1_NumericUpDown_NrOfPoints.ValueChanged
         If FactorySettingsTabControl.SelectedIndex = FactorySettingsTabControl.TabPages.IndexOf(TabFSCalibrationUnit1) Then
-            Load_DataGrid(FS_CalUnit1_DataGridView, FS_CalUnit1_NumericUpDown_NrOfPoints.Value, 181, FS_CALUnit1_Label_Synchronised, SensorUnits(1), FS_CALUnit1_Label_ErrorMessage, FS_CalUnit1_Button_SaveValues, False)
+            Load_DataGrid(FS_CalUnit1_DataGridView, FS_CalUnit1_NumericUpDown_NrOfPoints.Value, RI_Unit1CALFrom1, FS_CALUnit1_Label_Synchronised, SensorUnits(1), FS_CALUnit1_Label_ErrorMessage, FS_CalUnit1_Button_SaveValues, False)
         End If
     End Sub
 
     Private Sub CAL_NumericUpDown_NrOfPoints_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CAL_NumericUpDown_NrOfPoints.ValueChanged
         If MainTabControl.SelectedIndex = MainTabControl.TabPages.IndexOf(TabCalibration) Then
-            Load_DataGrid(CAL_DataGridView, CAL_NumericUpDown_NrOfPoints.Value, 221, CAL_Label_Synchronised, SensorUnits(2), CAL_Label_ErrorMessage, CAL_Button_SaveValues, False)
+            Load_DataGrid(CAL_DataGridView, CAL_NumericUpDown_NrOfPoints.Value, RI_CDUCALFrom1, CAL_Label_Synchronised, SensorUnits(2), CAL_Label_ErrorMessage, CAL_Button_SaveValues, False)
         End If
     End Sub
 
@@ -412,7 +412,7 @@ Partial Public Class Menu
         Dim CurrentRow As Integer = FS_CalUnit0_DataGridView.CurrentCell.RowIndex
         If CurrentCol = FS_CalUnit0_DataGridView.Columns("GetVal").Index Then
             FS_CalUnit0_DataGridView(FS_CalUnit0_DataGridView.Columns("Unit0RawVal").Index, CurrentRow).Value = FS_CalUnit0_TextBox_CurRawValue.Text
-            Validate_DataGrid(FS_CalUnit0_DataGridView, 141, FS_CALUnit0_Label_Synchronised, SensorUnits(0), FS_CALUnit0_Label_ErrorMessage, FS_CalUnit0_Button_SaveValues)
+            Validate_DataGrid(FS_CalUnit0_DataGridView, RI_Unit0CALFrom1, FS_CALUnit0_Label_Synchronised, SensorUnits(0), FS_CALUnit0_Label_ErrorMessage, FS_CalUnit0_Button_SaveValues)
         End If
     End Sub
 
@@ -423,7 +423,7 @@ Partial Public Class Menu
         If CurrentCol = FS_CalUnit1_DataGridView.Columns("GetVal").Index Then
             ' Unit 1 points take the value of the unit it is based on, not its own raw value.
             FS_CalUnit1_DataGridView(FS_CalUnit1_DataGridView.Columns("Unit1RawVal").Index, CurrentRow).Value = FS_CalUnit1_TextBox_CalUnit0_Value.Text
-            Validate_DataGrid(FS_CalUnit1_DataGridView, 181, FS_CALUnit1_Label_Synchronised, SensorUnits(1), FS_CALUnit1_Label_ErrorMessage, FS_CalUnit1_Button_SaveValues)
+            Validate_DataGrid(FS_CalUnit1_DataGridView, RI_Unit1CALFrom1, FS_CALUnit1_Label_Synchronised, SensorUnits(1), FS_CALUnit1_Label_ErrorMessage, FS_CalUnit1_Button_SaveValues)
         End If
     End Sub
   
@@ -433,7 +433,7 @@ Partial Public Class Menu
         Dim CurrentRow As Integer = CAL_DataGridView.CurrentCell.RowIndex
         If CurrentCol = CAL_DataGridView.Columns("GetVal").Index Then
             CAL_DataGridView(CAL_DataGridView.Columns("CDURawVal").Index, CurrentRow).Value = CAL_TextBox_CalUnit0_Value.Text
-            Validate_DataGrid_CDU(CAL_DataGridView, 221, CAL_Label_Synchronised, SensorUnits(2), CAL_Label_ErrorMessage, CAL_Button_SaveValues)
+            Validate_DataGrid_CDU(CAL_DataGridView, RI_CDUCALFrom1, CAL_Label_Synchronised, SensorUnits(2), CAL_Label_ErrorMessage, CAL_Button_SaveValues)
         End If
     End Sub
 
@@ -471,7 +471,7 @@ Partial Public Class Menu
 #End Region
 
 #Region "Keyboard Handling"
-    Private Sub TextBox_NumbersOnly(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PAR_TextBox_Unit0AvgNr.KeyPress, PAR_TextBox_TempAvgNr.KeyPress, PAR_TextBox_SwitchOnLevel.KeyPress, PAR_TextBox_SwitchOffLevel.KeyPress, PAR_TextBox_SwitchDelayTime.KeyPress, PAR_TextBox_ServiceLevelAccessCode.KeyPress, PAR_Textbox_ModbusAddress.KeyPress, PAR_TextBox_CurrentloopMin.KeyPress, PAR_TextBox_CurrentloopMax.KeyPress, PAR_TextBox_CurrentloopFail.KeyPress, GridviewCellEditingEvent.KeyPress, FS_SET_TextBox_ModbusAddress.KeyPress, FS_SET_TextBox_Correction4V1vsVdd.KeyPress, FS_SET_TextBox_TempAvgNr.KeyPress, FS_SET_TextBox_SwitchOnLevel.KeyPress, FS_SET_TextBox_SwitchOffLevel.KeyPress, FS_SET_TextBox_SwitchDelayTime.KeyPress, FS_SET_TextBox_PT1000TempHysteresis.KeyPress, FS_SET_TextBox_PT1000MaxLimit.KeyPress, FS_SET_TextBox_PathLength.KeyPress, FS_SET_TextBox_PCBTempHysteresis.KeyPress, FS_SET_TextBox_PCBMaxLimit.KeyPress, FS_SET_TextBox_NomLEDVolt.KeyPress, FS_SET_TextBox_FilterWindow.KeyPress, FS_SET_TextBox_CurrentloopMin.KeyPress, FS_SET_TextBox_CurrentloopMax.KeyPress, FS_SET_TextBox_CurrentloopFail.KeyPress, FS_SET_TextBox_Unit0AvgNr.KeyPress, FS_CalUnit1_NumericUpDown_NrOfPoints.KeyPress, FS_CalUnit1_DataGridView.KeyPress, FS_CalUnit0_TextBox_LowNTUVal.KeyPress, FS_CalUnit0_TextBox_HighNTUVal.KeyPress, FS_CalUnit0_TextBox_Set_TempCorrFactor.KeyPress, FS_CalUnit0_TextBox_Set_T_Fix.KeyPress, FS_CalUnit0_TextBox_Set_F_SlopeCFactor.KeyPress, FS_CalUnit0_TextBox_Set_F_SlopeBFactor.KeyPress, FS_CalUnit0_TextBox_Set_F_SlopeAFactor.KeyPress, FS_CalUnit0_TextBox_Set_Temp.KeyPress, FS_CalUnit0_DataGridView.KeyPress, CAL_TextBox_CDUUnitFactor.KeyPress, Com_Combo_ModBusAddress.KeyPress, CAL_DataGridView.KeyPress, CAL_NumericUpDown_NrOfPoints.KeyPress
+    Private Sub TextBox_NumbersOnly(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PAR_TextBox_Unit0AvgNr.KeyPress, PAR_TextBox_TempAvgNr.KeyPress, PAR_TextBox_SwitchOnLevel.KeyPress, PAR_TextBox_SwitchOffLevel.KeyPress, PAR_TextBox_SwitchDelayTime.KeyPress, PAR_TextBox_ServiceLevelAccessCode.KeyPress, PAR_Textbox_ModbusAddress.KeyPress, PAR_TextBox_CurrentloopMin.KeyPress, PAR_TextBox_CurrentloopMax.KeyPress, PAR_TextBox_CurrentloopFail.KeyPress, GridviewCellEditingControl.KeyPress, FS_SET_TextBox_ModbusAddress.KeyPress, FS_SET_TextBox_Correction4V1vsVdd.KeyPress, FS_SET_TextBox_TempAvgNr.KeyPress, FS_SET_TextBox_SwitchOnLevel.KeyPress, FS_SET_TextBox_SwitchOffLevel.KeyPress, FS_SET_TextBox_SwitchDelayTime.KeyPress, FS_SET_TextBox_PT1000TempHysteresis.KeyPress, FS_SET_TextBox_PT1000MaxLimit.KeyPress, FS_SET_TextBox_PathLength.KeyPress, FS_SET_TextBox_PCBTempHysteresis.KeyPress, FS_SET_TextBox_PCBMaxLimit.KeyPress, FS_SET_TextBox_NomLEDVolt.KeyPress, FS_SET_TextBox_FilterWindow.KeyPress, FS_SET_TextBox_CurrentloopMin.KeyPress, FS_SET_TextBox_CurrentloopMax.KeyPress, FS_SET_TextBox_CurrentloopFail.KeyPress, FS_SET_TextBox_Unit0AvgNr.KeyPress, FS_CalUnit1_NumericUpDown_NrOfPoints.KeyPress, FS_CalUnit1_DataGridView.KeyPress, FS_CalUnit0_TextBox_LowNTUVal.KeyPress, FS_CalUnit0_TextBox_HighNTUVal.KeyPress, FS_CalUnit0_TextBox_Set_TempCorrFactor.KeyPress, FS_CalUnit0_TextBox_Set_T_Fix.KeyPress, FS_CalUnit0_TextBox_Set_F_SlopeCFactor.KeyPress, FS_CalUnit0_TextBox_Set_F_SlopeBFactor.KeyPress, FS_CalUnit0_TextBox_Set_F_SlopeAFactor.KeyPress, FS_CalUnit0_TextBox_Set_Temp.KeyPress, FS_CalUnit0_DataGridView.KeyPress, CAL_TextBox_CDUUnitFactor.KeyPress, Com_Combo_ModBusAddress.KeyPress, CAL_DataGridView.KeyPress, CAL_NumericUpDown_NrOfPoints.KeyPress
         ' Backspace, comma, minus and period pass, along with digits 48-57; every other key is
         ' swallowed with a beep. Only single keys are filtered, not their count or position, and
         ' pasted text does not go through KeyPress.

@@ -54,7 +54,7 @@ Partial Public Class Menu
         CurrentTimerState = GraphTimer.IsRunning
         If CurrentTimerState Then GraphTimer.Stop()
 
-        SaveRegistervalue(98, 1, False)
+        SaveRegistervalue(RI_OffsetZero, 1, False)
         ' Each available unit's offset register is read back so every unit shows the new zero
         ' offset, not just the active one.
         For Each sunit As NameValuePair In SensorUnitsAvailable
@@ -112,8 +112,7 @@ Partial Public Class Menu
         Dim Sample As XmlDocument = New XmlDocument()
         Dim XMLMainElement As XmlElement
         Dim XMLSubElement As XmlElement
-        Dim linenumber = 0
-        Dim ReadMeElement As XmlElement
+        Dim XMLNewElement As XmlElement
 
         Sample.LoadXml("<?xml version=""1.0"" encoding=""utf-8""?><!--SensorSettings--><root></root>")
         SaveFileDialog1.DefaultExt = "CDU"
@@ -123,20 +122,20 @@ Partial Public Class Menu
             Dim objFileInfo As New IO.FileInfo(SaveFileDialog1.FileName)
 
             'write firmware id
-            ReadMeElement = Sample.CreateElement("SensorFirmware")
+            XMLNewElement = Sample.CreateElement("SensorFirmware")
             ' The first character is the sensor type and the rest is the firmware ID from four
             ' registers. Loading rejects a file whose first character differs and asks before
             ' accepting a different firmware ID.
-            ReadMeElement.InnerText = Chr(SensorType) & RegToString(FirmwareID.Pointer, 4)
-            Sample.DocumentElement.AppendChild(ReadMeElement)
+            XMLNewElement.InnerText = Chr(SensorType) & RegToString(FirmwareID.Pointer, 4)
+            Sample.DocumentElement.AppendChild(XMLNewElement)
 
             ' The range 220 to 258 is inclusive, 39 registers. Only writable registers the user
             ' has access to are stored, and loading accepts the same range.
             For pointer = 220 To 258
                 If HasAccess(pointer, True) And Modbusarray(pointer).writeable Then
                     'storing ModBusArray(pointer) in a file
-                    ReadMeElement = Sample.CreateElement("data")
-                    XMLMainElement = Sample.DocumentElement.AppendChild(ReadMeElement)
+                    XMLNewElement = Sample.CreateElement("data")
+                    XMLMainElement = Sample.DocumentElement.AppendChild(XMLNewElement)
                     XMLSubElement = Sample.CreateElement("Register")
                     XMLSubElement.InnerText = pointer
                     XMLMainElement.AppendChild(XMLSubElement)
@@ -145,7 +144,6 @@ Partial Public Class Menu
                     XMLSubElement.InnerText = ModBusArray(pointer).AsUShort
                     XMLMainElement.AppendChild(XMLSubElement)
 
-                    linenumber = linenumber + 1
                 End If
             Next
 
@@ -231,12 +229,12 @@ Partial Public Class Menu
                 SensorUnits(2).Precision = ModBusArray(CDUUnitFactor.Pointer).AsShort - 1
                 ' TrimEnd with an empty array removes trailing white space; the asterisk marks the
                 ' custom unit.
-                SensorUnits(2).Unit = Functions.RegToString(CDUUnitName.Pointer, 5).TrimEnd({}) & "*"
+                SensorUnits(2).Unit = Functions.RegToString(CDUUnitName.Pointer, RI_CDUUnitName_Length).TrimEnd({}) & "*"
                 ' Register 220 holds the number of calibration points, and the table starts at
                 ' 221.
                 CAL_NumericUpDown_NrOfPoints.Value = ModBusArray(RI_CDUCALPointsUsed).AsUShort
-                CAL_TextBox_CDUUnit.Text = Functions.RegToString(CDUUnitName.Pointer, 5)
-                Load_DataGrid(CAL_DataGridView, CAL_NumericUpDown_NrOfPoints.Value, 221, CAL_Label_Synchronised, SensorUnits(2), CAL_Label_ErrorMessage, CAL_Button_SaveValues, False)
+                CAL_TextBox_CDUUnit.Text = Functions.RegToString(CDUUnitName.Pointer, RI_CDUUnitName_Length)
+                Load_DataGrid(CAL_DataGridView, CAL_NumericUpDown_NrOfPoints.Value, RI_CDUCALFrom1, CAL_Label_Synchronised, SensorUnits(2), CAL_Label_ErrorMessage, CAL_Button_SaveValues, False)
 
                 DialogMessage(MessageBoxButtons.OK, "message073", Nothing, Nothing, Nothing, Nothing, "", "")
             Else

@@ -20,11 +20,11 @@ Partial Public Class Menu
         Dim allok As Boolean = True
         ' Both sides are trimmed, so padding in the register string or stray spaces in the box do
         ' not count as a difference.
-        If Trim(ID_TextBox_Manufacturer_Current.Text) <> Trim(RegToString(Constants.ManufacturerID.Pointer, 5)) Then allok = False
-        If Trim(ID_TextBox_Reseller_Current.Text) <> Trim(RegToString(Constants.ResellerID.Pointer, 5)) Then allok = False
-        If Trim(ID_TextBox_SensorSerieNr_Current.Text) <> Trim(RegToString(Constants.SensorSerieNr.Pointer, 15)) Then allok = False
-        If Trim(ID_TextBox_SensorTagNr_Current.Text) <> Trim(RegToString(Constants.SensorTagNr.Pointer, 15)) Then allok = False
-        If Trim(ID_TextBox_SensorTypeNr_Current.Text) <> Trim(RegToString(Constants.SensorTypeNr.Pointer, 15)) Then allok = False
+        If Trim(ID_TextBox_Manufacturer_Current.Text) <> Trim(RegToString(Constants.ManufacturerID.Pointer, RI_ManufacturerIDLength)) Then allok = False
+        If Trim(ID_TextBox_Reseller_Current.Text) <> Trim(RegToString(Constants.ResellerID.Pointer, RI_ResellerIDLength)) Then allok = False
+        If Trim(ID_TextBox_SensorSerieNr_Current.Text) <> Trim(RegToString(Constants.SensorSerieNr.Pointer, RI_SensorSerieNrLength)) Then allok = False
+        If Trim(ID_TextBox_SensorTagNr_Current.Text) <> Trim(RegToString(Constants.SensorTagNr.Pointer, RI_SensorTagNrLength)) Then allok = False
+        If Trim(ID_TextBox_SensorTypeNr_Current.Text) <> Trim(RegToString(Constants.SensorTypeNr.Pointer, RI_SensorTypeNrLength)) Then allok = False
         If allok = False Then
             ID_Label_Synchronised.Text = TranslateMessage("message013", Nothing, Nothing, Nothing, Nothing, "", "")  'not synchronised with sensor
             ID_Label_Synchronised.ForeColor = NotSynchronisedColor
@@ -168,18 +168,18 @@ Partial Public Class Menu
             Dim refLowValue As Integer
             ' Only sensor types 67, 68 and 66 store anything. Any other type saves nothing but
             ' still waits and refreshes the tab.
-            If SensorType = 67 Then
+            If SensorType = PossibleBootloaderTypes.Reflection Then
                 '//Test if we are close to saturation
                 If ModBusArray(RI_AmpOnRAW).AsUShort > NTUMaxCalibrationADCValue Or ModBusArray(RI_AmpOffRAW).AsUShort > NTUMaxCalibrationADCValue Then
                     DialogMessage(MessageBoxButtons.OK, "message079", Nothing, Nothing, Nothing, Nothing, "", "")
                 Else
-                    ' The UShort cast cannot wrap here because ΔADC was checked to be non-negative
+                    ' The UShort subtraction cannot wrap here because ΔADC was checked to be non-negative
                     ' above.
-                    SaveRegistervalue(Constants.d_VRef0Pct.Pointer, CorrectDACValueforTemp(CType(ModBusArray(RI_AmpOnRAW).AsUShort - ModBusArray(RI_AmpOffRAW).AsUShort, UShort)), False)
+                    SaveRegistervalue(Constants.d_VRef0Pct.Pointer, CorrectDACValueforTemp(ModBusArray(RI_AmpOnRAW).AsUShort - ModBusArray(RI_AmpOffRAW).AsUShort), False)
                 End If
-            ElseIf SensorType = 68 Then
+            ElseIf SensorType = PossibleBootloaderTypes.NTU Then
                 If TryGetFieldValue(REFLowNTUValue, FS_CalUnit0_TextBox_LowNTUVal.Text, refLowValue) Then
-                    Dim refLowDadc As Integer = CorrectDACValueforTemp(CType(ModBusArray(RI_AmpOnRAW).AsUShort - ModBusArray(RI_AmpOffRAW).AsUShort, UShort))
+                    Dim refLowDadc As Integer = CorrectDACValueforTemp(ModBusArray(RI_AmpOnRAW).AsUShort - ModBusArray(RI_AmpOffRAW).AsUShort)
                     ' The low reference must be strictly below the stored high reference; an equal
                     ' value is rejected.
                     If refLowValue >= ModBusArray(Constants.REFNTUValue.Pointer).AsShort Then
@@ -198,7 +198,7 @@ Partial Public Class Menu
                 Else
                     MsgBox("The Given Low NTU Value is not valid")
                 End If
-            ElseIf SensorType = 66 Then
+            ElseIf SensorType = PossibleBootloaderTypes.Transmission Then
                 ' Copies the live registers 18 and 19 into the two reference registers.
                 SaveRegistervalue(Constants.IRefDemi.Pointer, ModBusArray(RI_ILight).AsUShort, False)
                 SaveRegistervalue(Constants.IRefDark.Pointer, ModBusArray(RI_IDark).AsUShort, False)
@@ -215,13 +215,13 @@ Partial Public Class Menu
         If delatADC < 0 Then
             MsgBox("The measured ΔADC is negative: " & delatADC & " This is not valid. There may be too much environmental interference. The values have not been saved")
         Else
-            If SensorType = 67 Then
+            If SensorType = PossibleBootloaderTypes.Reflection Then
                 ' The 50% point is stored relative to the 0% point. A corrected ΔADC of 2300 with
                 ' d_VRef0Pct at 800 saves 1500, so the zero point must be calibrated first.
-                SaveRegistervalue(Constants.d_VRef50Pct.Pointer, CorrectDACValueforTemp(CType(ModBusArray(RI_AmpOnRAW).AsUShort - ModBusArray(RI_AmpOffRAW).AsUShort, UShort)) - ModBusArray(Constants.d_VRef0Pct.Pointer).AsUShort, False)
-            ElseIf SensorType = 68 Then
+                SaveRegistervalue(Constants.d_VRef50Pct.Pointer, CorrectDACValueforTemp(ModBusArray(RI_AmpOnRAW).AsUShort - ModBusArray(RI_AmpOffRAW).AsUShort) - ModBusArray(Constants.d_VRef0Pct.Pointer).AsUShort, False)
+            ElseIf SensorType = PossibleBootloaderTypes.NTU Then
                 Dim refHighValue As Integer
-                Dim refHighDadc As Integer = CorrectDACValueforTemp(CType(ModBusArray(RI_AmpOnRAW).AsUShort - ModBusArray(RI_AmpOffRAW).AsUShort, UShort))
+                Dim refHighDadc As Integer = CorrectDACValueforTemp(ModBusArray(RI_AmpOnRAW).AsUShort - ModBusArray(RI_AmpOffRAW).AsUShort)
                 If TryGetFieldValue(REFNTUValue, FS_CalUnit0_TextBox_HighNTUVal.Text, refHighValue) Then
                     'Test if we are close to saturation
                     If ModBusArray(RI_AmpOnRAW).AsUShort > NTUMaxCalibrationADCValue Or ModBusArray(RI_AmpOffRAW).AsUShort > NTUMaxCalibrationADCValue Then
@@ -350,11 +350,11 @@ Partial Public Class Menu
             OpenFileDialog1.FileName = ""
             If OpenFileDialog1.ShowDialog = DialogResult.OK Then
                 xmlDoc.Load(OpenFileDialog1.FileName)
-                Dim DocumentElement = xmlDoc.DocumentElement.SelectSingleNode("SensorFirmware")
+                Dim SensorFirmwareNode = xmlDoc.DocumentElement.SelectSingleNode("SensorFirmware")
                 ' On a firmware mismatch, any answer other than Yes aborts before a single
                 ' register is written.
-                If RegToString(Constants.FirmwareID.Pointer, 4) <> DocumentElement.InnerText Then
-                    If DialogMessage(MessageBoxButtons.YesNo, "message038", DocumentElement.InnerText, RegToString(Constants.FirmwareID.Pointer, 4), Nothing, Nothing, "", "") <> Windows.Forms.DialogResult.Yes Then Exit Sub
+                If RegToString(Constants.FirmwareID.Pointer, 4) <> SensorFirmwareNode.InnerText Then
+                    If DialogMessage(MessageBoxButtons.YesNo, "message038", SensorFirmwareNode.InnerText, RegToString(Constants.FirmwareID.Pointer, 4), Nothing, Nothing, "", "") <> Windows.Forms.DialogResult.Yes Then Exit Sub
                 End If
                 ' "//data" matches data elements at any depth, not only direct children of root.
                 Dim nodes As XmlNodeList = xmlDoc.DocumentElement.SelectNodes("//data")
@@ -407,41 +407,41 @@ Partial Public Class Menu
 
     Private Sub CAL_Button_SaveValues_Click(sender As Object, e As EventArgs) Handles CAL_Button_SaveValues.Click
         '//First save CDUUnit string
-        SaveStringRegister(Constants.CDUUnitName.Pointer, CAL_TextBox_CDUUnit.Text, 5)
+        SaveStringRegister(Constants.CDUUnitName.Pointer, CAL_TextBox_CDUUnit.Text, RI_CDUUnitName_Length)
         ' The factor is stored as its base-10 logarithm; a factor of 1000 is stored as 3.
         SaveRegistervalue(Constants.CDUUnitFactor.Pointer, Math.Log10(SensorUnits(2).Factor), False)
-        ' The start register 221 must match the one passed to Validate_DataGrid_CDU in
-        ' CAL_DataGridView_CellEndEdit. The same pairing holds for 141 and 181 with their grids.
-        SaveCalibrationTable(CAL_DataGridView, CAL_NumericUpDown_NrOfPoints.Value, 221, SensorUnits(2))
+        ' The start register RI_CDUCALFrom1 must match the one passed to Validate_DataGrid_CDU in
+        ' CAL_DataGridView_CellEndEdit. The same pairing holds for RI_Unit0CALFrom1 and RI_Unit1CALFrom1 with their grids.
+        SaveCalibrationTable(CAL_DataGridView, CAL_NumericUpDown_NrOfPoints.Value, RI_CDUCALFrom1, SensorUnits(2))
         EnterTabCalibrationCDU()  'To refresh and reformat the data
     End Sub
 
     Private Sub FS_CalAU_Button_SaveValues_Click(sender As Object, e As EventArgs) Handles FS_CalUnit0_Button_SaveValues.Click
         ' The table is saved for every sensor type. The unit name and the full reload apply only
         ' to type 68.
-        SaveCalibrationTable(FS_CalUnit0_DataGridView, FS_CalUnit0_NumericUpDown_NrOfPoints.Value, 141, SensorUnits(0))
-        If SensorType = 68 Then
-            SaveStringRegister(Constants.Unit0UnitName.Pointer, FS_CalUnit0_TextBox_Unit0Unit.Text, 5)
+        SaveCalibrationTable(FS_CalUnit0_DataGridView, FS_CalUnit0_NumericUpDown_NrOfPoints.Value, RI_Unit0CALFrom1, SensorUnits(0))
+        If SensorType = PossibleBootloaderTypes.NTU Then
+            SaveStringRegister(Constants.Unit0UnitName.Pointer, FS_CalUnit0_TextBox_Unit0Unit.Text, RI_Unit0UnitName_Length)
             GetAllSensorValues() 'reload values in order to keep synchronisation in ModbusArray
         End If
         EnterTabFSCalibrationUnit0()  'To refresh and reformat the data
     End Sub
 
     Private Sub FS_CalUnit1_Button_SaveValues_Click(sender As Object, e As EventArgs) Handles FS_CalUnit1_Button_SaveValues.Click
-        SaveCalibrationTable(FS_CalUnit1_DataGridView, FS_CalUnit1_NumericUpDown_NrOfPoints.Value, 181, SensorUnits(1))
+        SaveCalibrationTable(FS_CalUnit1_DataGridView, FS_CalUnit1_NumericUpDown_NrOfPoints.Value, RI_Unit1CALFrom1, SensorUnits(1))
         EnterTabFSCalibrationUnit1()  'To refresh and reformat the data
     End Sub
 
     Private Sub CAL_DataGridView_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles CAL_DataGridView.CellEndEdit
-        Validate_DataGrid_CDU(Me.CAL_DataGridView, 221, CAL_Label_Synchronised, SensorUnits(2), CAL_Label_ErrorMessage, CAL_Button_SaveValues)
+        Validate_DataGrid_CDU(Me.CAL_DataGridView, RI_CDUCALFrom1, CAL_Label_Synchronised, SensorUnits(2), CAL_Label_ErrorMessage, CAL_Button_SaveValues)
     End Sub
 
     Private Sub FS_CalUnit0_DataGridView_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles FS_CalUnit0_DataGridView.CellEndEdit
-        Validate_DataGrid(Me.FS_CalUnit0_DataGridView, 141, FS_CALUnit0_Label_Synchronised, SensorUnits(0), FS_CALUnit0_Label_ErrorMessage, FS_CalUnit0_Button_SaveValues)
+        Validate_DataGrid(Me.FS_CalUnit0_DataGridView, RI_Unit0CALFrom1, FS_CALUnit0_Label_Synchronised, SensorUnits(0), FS_CALUnit0_Label_ErrorMessage, FS_CalUnit0_Button_SaveValues)
     End Sub
 
     Private Sub FS_CalUnit1_DataGridView_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles FS_CalUnit1_DataGridView.CellEndEdit
-        Validate_DataGrid(Me.FS_CalUnit1_DataGridView, 181, FS_CALUnit1_Label_Synchronised, SensorUnits(1), FS_CALUnit1_Label_ErrorMessage, FS_CalUnit1_Button_SaveValues)
+        Validate_DataGrid(Me.FS_CalUnit1_DataGridView, RI_Unit1CALFrom1, FS_CALUnit1_Label_Synchronised, SensorUnits(1), FS_CALUnit1_Label_ErrorMessage, FS_CalUnit1_Button_SaveValues)
     End Sub
 
 #End Region
