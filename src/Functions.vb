@@ -403,8 +403,8 @@ Module Functions
         Menu.PAR_Textbox_ModbusAddress.Text = CStr(ModBusArray(MODBUSAddress.Pointer).AsUShort)
         Menu.PAR_TextBox_ServiceLevelAccessCode.Text = CStr(ModBusArray(ServiceLevelAccessCode.Pointer).AsUShort)
         ' Bit 0 is the extra-digit flag and bit 1 the noise filter, taken from the last full read.
-        Menu.PAR_CheckBox_ExtraDigit.Checked = ViewsettingsBits(0)
-        Menu.PAR_CheckBox_NoiseFilter.Checked = ViewsettingsBits(1)
+        Menu.PAR_CheckBox_ExtraDigit.Checked = ViewsettingsBits(Enums.Viewsettingsbits.Extra_Digit)
+        Menu.PAR_CheckBox_NoiseFilter.Checked = ViewsettingsBits(Enums.Viewsettingsbits.Noise_Filtering)
         Menu.PAR_Label_Synchronised.Text = TranslateMessage("message012")
         Menu.PAR_Label_Synchronised.ForeColor = SynchronisedColor
         ParametersTabHoldEvents = False
@@ -1528,8 +1528,8 @@ Module Functions
         ' View settings are written only when bit 0 or 1 changed; the other bits keep their values
         ' from the last full read.
         If ViewsBits(0) <> Menu.PAR_CheckBox_ExtraDigit.Checked Or ViewsBits(1) <> Menu.PAR_CheckBox_NoiseFilter.Checked Then
-            ViewsettingsBits(0) = Menu.PAR_CheckBox_ExtraDigit.Checked
-            ViewsettingsBits(1) = Menu.PAR_CheckBox_NoiseFilter.Checked
+            ViewsettingsBits(Enums.Viewsettingsbits.Extra_Digit) = Menu.PAR_CheckBox_ExtraDigit.Checked
+            ViewsettingsBits(Enums.Viewsettingsbits.Noise_Filtering) = Menu.PAR_CheckBox_NoiseFilter.Checked
             Dim IntArray() As Integer = New Integer() {0}
             ViewsettingsBits.CopyTo(IntArray, 0)
             ' A full re-read follows because bit 0 changes every unit's precision in HarvestUnits.
@@ -1578,8 +1578,8 @@ Module Functions
         'Save Only The manipulatie viewsettings as factory values
         ViewsettingsBitsF.SetAll(False)
         ' All other factory view bits stay cleared.
-        ViewsettingsBitsF(0) = Menu.PAR_CheckBox_ExtraDigit.Checked
-        ViewsettingsBitsF(1) = Menu.PAR_CheckBox_NoiseFilter.Checked
+        ViewsettingsBitsF(Enums.Viewsettingsbits.Extra_Digit) = Menu.PAR_CheckBox_ExtraDigit.Checked
+        ViewsettingsBitsF(Enums.Viewsettingsbits.Noise_Filtering) = Menu.PAR_CheckBox_NoiseFilter.Checked
         Dim IntArray() As Integer = New Integer() {0}
         ViewsettingsBitsF.CopyTo(IntArray, 0)
         SaveRegistervalue(ViewsettingsF.Pointer, IntArray(0))
@@ -2155,7 +2155,7 @@ Module Functions
         Globals.SensorUnits(2).Factor = CSng(10 ^ (ModBusArray(Constants.CDUUnitFactor.Pointer).AsShort))
         Globals.SensorUnits(2).Precision = ModBusArray(Constants.CDUUnitFactor.Pointer).AsShort - 1
 
-        If Globals.ViewsettingsBits.Get(0) Then Globals.SensorUnits(2).Precision += 1
+        If Globals.ViewsettingsBits.Get(Enums.Viewsettingsbits.Extra_Digit) Then Globals.SensorUnits(2).Precision += 1
         Globals.SensorUnits(2).Unit = RegToString(Constants.CDUUnitName.Pointer, 5).TrimEnd + "*"
 
         UpdateGeneralSettingsFields()
@@ -2251,7 +2251,7 @@ Module Functions
                    .Unit = RegToString(ExtBaseAdress + SensorMax * c + 11, 5)})
                 SensorUnitsAvailable.Add(New NameValuePair With {.Name = RegToString(ExtBaseAdress + SensorMax * c + 11, 5), .Value = c})
                 ' Only available units get the extra digit.
-                If Globals.ViewsettingsBits.Get(0) Then SensorUnits(c).Precision += 1
+                If Globals.ViewsettingsBits.Get(Enums.Viewsettingsbits.Extra_Digit) Then SensorUnits(c).Precision += 1
                 ' ExportUnitCheckbox must already hold the 16 boxes from AddCheckboxesToExport.
                 ExportUnitCheckbox(c).Visible = True
                 ExportUnitCheckbox(c).Text = SensorUnits(c).Unit

@@ -112,7 +112,7 @@ Partial Public Class Menu
                     ' when view bit 0 is set.
                     SensorUnits(2).Factor = 10 ^ ModBusArray(CDUUnitFactor.Pointer).AsShort
                     SensorUnits(2).Precision = ModBusArray(CDUUnitFactor.Pointer).AsShort - 1
-                    If viewsettingsBits(0) = True Then
+                    If viewsettingsBits(Enums.Viewsettingsbits.Extra_Digit) = True Then
                         SensorUnits(2).Precision += 1
                     End If
 

@@ -171,10 +171,10 @@ Partial Public Class Menu
             If Not PAR_CheckBox_ExtraDigit.Checked Then
                 ' Without the extra digit, precision is one less than the unit's default.
                 CurrentUnit.Precision = SensorUnits(CurrentUnitNumber).Precision - 1
-                ViewsettingsBits(0) = False
+                ViewsettingsBits(Enums.Viewsettingsbits.Extra_Digit) = False
             Else
                 CurrentUnit.Precision = ModBusArray(CustomUnitPointer + (CustomUnitOffsetPointer * CurrentUnitNumber) + 1).AsShort
-                ViewsettingsBits(0) = True
+                ViewsettingsBits(Enums.Viewsettingsbits.Extra_Digit) = True
             End If
             'this deals with the change to custom unit, and back and forth
             UpdateSensorSettingsFields()
