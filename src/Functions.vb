@@ -999,8 +999,8 @@ Module Functions
         Dim Message As String
         Message = TranslateMessage(MessageID, Par1, Par2, Par3, Par4, Par5, Par6)
 
-        ' MessageBoxButtons.OK has the value 0, so only plain OK boxes get the information icon;
-        ' every other button set shows the question icon.
+        ' Only plain OK boxes get the information icon; every other button set shows the question
+        ' icon.
         If MessageBoxButtons = MessageBoxButtons.OK Then
             MessageBoxIcon = MessageBoxIcon.Information
         Else
@@ -1235,8 +1235,6 @@ Module Functions
 
         'Watch aboveCheck if USB connection is present and active      
         DeviceDescription = vbNullChar
-
-        ' FT_LIST_NUMBER_ONLY: only the number of attached devices comes back here.
 
         FT_Status = FT_GetNumberOfDevices(DeviceCount, DeviceDescription, FT_LIST_NUMBER_ONLY)
 
